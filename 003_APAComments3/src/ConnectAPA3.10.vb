@@ -372,7 +372,7 @@ Partial Public Class ConnectAPA3
     ReDim Preserve CountsArray(TotalCounts)
     CountsArray(TotalCounts) = "AlrightAllRight" & " " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
     applicationObject.Selection.Comments.Add((applicationObject.Selection.Range))
-    applicationObject.Selection.TypeText("Most of the time, affect is a verb and effect is a noun. Exceptions are rare.")
+    applicationObject.Selection.TypeText("All right means adequate or satisfactory. Alright is not a word.")
 
     If (CountsValid = True) Then
       Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
@@ -441,7 +441,7 @@ Partial Public Class ConnectAPA3
     ReDim Preserve CountsArray(TotalCounts)
     CountsArray(TotalCounts) = "DiscreetDiscrete" & " " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
     applicationObject.Selection.Comments.Add((applicationObject.Selection.Range))
-    applicationObject.Selection.TypeText("Most of the time, affect is a verb and effect is a noun. Exceptions are rare.")
+    applicationObject.Selection.TypeText("Discreet means prudent or circumspect. Discrete means separate or distinct.")
 
     If (CountsValid = True) Then
       Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)

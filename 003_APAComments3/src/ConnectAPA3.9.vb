@@ -14,7 +14,7 @@ Imports System.Drawing
 Partial Public Class ConnectAPA3
 
     Implements Extensibility.IDTExtensibility2
-    Implements Office.IRibbonExtensibility
+    Implements Microsoft.Office.Core.IRibbonExtensibility
 
 
 #Region "Macros"
