@@ -24,12 +24,32 @@ Partial Public Class ConnectMLA37
     ''' <summary>
     ''' Path of the log file. It is read only when CountsValid is True.
     ''' </summary>
-    Private FILE_NAME As String
+    Private FILE_NAME As String = "C:\ProgramData\Microsoft\OFFICE\DATA\gradeassiststats.txt"
     ''' <summary>
     ''' Controls writing to FILE_NAME. When it is False, uses are still recorded in CountsArray but
     ''' nothing reaches disk.
     ''' </summary>
-    Private CountsValid As Boolean
+    Private CountsValid As Boolean = Directory.Exists("C:\ProgramData\Microsoft\OFFICE\DATA")
+
+    Public Sub OnConnection(ByVal application As Object, ByVal connectMode As Extensibility.ext_ConnectMode, ByVal addInInst As Object, ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnConnection
+        applicationObject = CType(application, Word.Application)
+    End Sub
+
+    Public Sub OnDisconnection(ByVal RemoveMode As Extensibility.ext_DisconnectMode, ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnDisconnection
+    End Sub
+
+    Public Sub OnAddInsUpdate(ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnAddInsUpdate
+    End Sub
+
+    Public Sub OnStartupComplete(ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnStartupComplete
+    End Sub
+
+    Public Sub OnBeginShutdown(ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnBeginShutdown
+    End Sub
+
+    Public Function GetCustomUI(ByVal RibbonID As String) As String Implements Microsoft.Office.Core.IRibbonExtensibility.GetCustomUI
+        Return My.Resources.Ribbon
+    End Function
 
 #Region "RibbonGeneration"
 #Region "Tab1"

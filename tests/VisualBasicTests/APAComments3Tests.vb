@@ -33,9 +33,7 @@ Public Class APAComments3Tests
     Public Sub WholePaperButtonTypesIntoTheBody()
         Dim document = Paper()
         Connect(Of ConnectAPA3)(document).GrammaticalDisruption(Nothing)
-        Assert.Empty(document.Comments)
-        Assert.StartsWith("Improper use of punctuation, grammar, and spelling", document.Text)
-        Assert.EndsWith("(Chapter 3, 3.05, p. 65). many reasons to study history.", document.Text)
+        AssertRemarkTypedIntoBody(document)
     End Sub
 
     <Fact>

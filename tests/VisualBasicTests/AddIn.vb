@@ -61,6 +61,13 @@ Friend Module AddIn
         Assert.Equal("Their are many reasons to study history.", document.Text)
     End Sub
 
+    ''' <summary>The grammar remark replaced "Their are" in the body, and no comment was added.</summary>
+    Public Sub AssertRemarkTypedIntoBody(document As WordDocument)
+        Assert.Empty(document.Comments)
+        Assert.StartsWith("Improper use of punctuation, grammar, and spelling throughout this paper", document.Text)
+        Assert.EndsWith(". many reasons to study history.", document.Text)
+    End Sub
+
     ''' <summary>The usage file holds one line per click, as "Name MM.dd.yyyy HH:mm:ss  paper.docx".</summary>
     Public Sub AssertLogged(ParamArray names As String())
         Dim lines = File.ReadAllLines(LogFile)
