@@ -230,6 +230,7 @@ Partial Public Class ConnectTur36
     Sub ParagraphTooLong(ByVal control As Microsoft.Office.Core.IRibbonControl) Implements CustomComments.IComments.ParagraphTooLong
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "ParagraphTooLong " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        applicationObject.Selection.Comments.Add(applicationObject.Selection.Range)
         applicationObject.Selection.TypeText("In most writing, excessively long paragraphs should be avoided.")
 
         If CountsValid Then

@@ -69,7 +69,7 @@ Partial Public Class ConnectTur36
         cRange = applicationObject.Selection.Range
         comments.Add(cRange)
 
-        applicationObject.Selection.TypeText("Most of the time, affect is a verb and effect is a noun. Exceptions are rare.")
+        applicationObject.Selection.TypeText("All right means adequate or satisfactory. Alright is not a word.")
 
         If CountsValid = True Then
             Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
@@ -145,7 +145,7 @@ Partial Public Class ConnectTur36
         cRange = applicationObject.Selection.Range
         comments.Add(cRange)
 
-        applicationObject.Selection.TypeText("Most of the time, affect is a verb and effect is a noun. Exceptions are rare.")
+        applicationObject.Selection.TypeText("Discreet means prudent or circumspect. Discrete means separate or distinct.")
 
         If CountsValid = True Then
             Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)

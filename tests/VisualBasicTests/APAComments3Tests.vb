@@ -6,10 +6,7 @@ Public Class APAComments3Tests
     Public Sub RibbonBindsEveryCallback()
         Dim addIn = Connect(Of ConnectAPA3)(Paper())
         AssertRibbonBindsEveryCallback(addIn)
-        ' Only the About group's buttons, which open web pages, stay enabled after the trial.
-        For Each button In XElement.Parse(addIn.GetCustomUI("")).Descendants().Where(Function(e) e.Name.LocalName = "button")
-            Assert.Equal(button.Parent.Attribute("id").Value <> "AboutGroup", button.Attribute("getEnabled")?.Value = "EnableButton")
-        Next
+        AssertTrialGuardsAllButTheAboutGroup(addIn)
     End Sub
 
     <Fact>
@@ -38,7 +35,7 @@ Public Class APAComments3Tests
 
     <Fact>
     Public Sub ClicksAreLoggedOnlyWhenTheLogFolderExistsAtLoad()
-        Dim addIn = Connect(Of ConnectAPA3)(Paper(), logged:=True)
+        Dim addIn = Connect(Of ConnectAPA3)(Paper(), AddressOf MakeLogFolder)
         addIn.Header(Nothing)
         addIn.GrammaticalDisruption(Nothing)
         AssertLogged("Header", "GrammaticalDisruption")

@@ -15,16 +15,21 @@ Friend Module AddIn
     Public Const LogFile As String = "C:\ProgramData\Microsoft\OFFICE\DATA\gradeassiststats.txt"
 
     ''' <summary>
-    ''' Builds the add-in in a new, empty working directory (holding the log folder when logged is True) and
-    ''' connects it to a document named paper.docx.
+    ''' Builds the add-in as Word loads it, in a new, empty working directory that is also the user's
+    ''' application-data folder, once prepare (if given) has set that directory up, and connects it to document.
     ''' </summary>
-    Public Function Connect(Of T As {IDTExtensibility2, New})(document As WordDocument, Optional logged As Boolean = False) As T
+    Public Function Connect(Of T As {IDTExtensibility2, New})(document As WordDocument, Optional prepare As Action = Nothing) As T
         Environment.CurrentDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
-        If logged Then Directory.CreateDirectory(LogFolder)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Environment.CurrentDirectory)
+        If prepare IsNot Nothing Then prepare()
         Dim connected As New T()
         connected.OnConnection(New WordApplication(document), ext_ConnectMode.ext_cm_Startup, Nothing, Nothing)
         Return connected
     End Function
+
+    Public Sub MakeLogFolder()
+        Directory.CreateDirectory(LogFolder)
+    End Sub
 
     Public Function Paper() As WordDocument
         Dim document As New WordDocument("paper.docx", "Their are many reasons to study history.")
@@ -50,6 +55,15 @@ Friend Module AddIn
         Assert.Equal(callbacks.Count, buttons.Count)
         For Each name In callbacks
             Assert.Single(buttons, Function(b) b.Attribute("id").Value = name AndAlso b.Attribute("onAction").Value = name)
+        Next
+    End Sub
+
+    ''' <summary>Every control of the ribbon asks EnableButton, the trial check, but the About group's web-page buttons.</summary>
+    Public Sub AssertTrialGuardsAllButTheAboutGroup(addIn As IRibbonExtensibility)
+        Dim controls = XElement.Parse(addIn.GetCustomUI("Microsoft.Word.Document")).Descendants().
+            Where(Function(e) e.Attribute("onAction") IsNot Nothing OrElse e.Attribute("getContent") IsNot Nothing)
+        For Each control In controls
+            Assert.Equal(control.Parent.Attribute("id").Value <> "AboutGroup", control.Attribute("getEnabled")?.Value = "EnableButton")
         Next
     End Sub
 

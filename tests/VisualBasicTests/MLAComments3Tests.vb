@@ -22,7 +22,7 @@ Public Class MLAComments3Tests
 
     <Fact>
     Public Sub ClicksAreLoggedWhenTheLogFolderExistsAtLoad()
-        Dim addIn = Connect(Of ConnectMLA37)(Paper(), logged:=True)
+        Dim addIn = Connect(Of ConnectMLA37)(Paper(), AddressOf MakeLogFolder)
         addIn.Capitalize(Nothing)
         addIn.Comment(Nothing)
         AssertLogged("Capitalize", "Comment")
