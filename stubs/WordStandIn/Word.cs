@@ -6,10 +6,15 @@ using System.Runtime.InteropServices;
 namespace Microsoft.Office.Interop.Word
 {
     [ComImport, Guid("1c4f2dae-fc17-4ebc-a63c-f991b4bc6c47")]
-    public interface Application
+    public interface _Application
     {
         Document ActiveDocument { get; }
         Selection Selection { get; }
+    }
+
+    [ComImport, Guid("b53e1536-1635-4866-8c38-feab833244fb")]
+    public interface Application : _Application
+    {
     }
 
     [ComImport, Guid("6bb6f2ae-5db9-41c6-9348-6201e13ba08a")]
