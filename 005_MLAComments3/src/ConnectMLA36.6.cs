@@ -5,7 +5,6 @@ using Extensibility;
 using Microsoft.Office.Core;
 using System.Reflection;
 using System.Windows.Forms;
-using Popup;
 using CustomComments;
 using Microsoft.Office.Interop.Word;
 

@@ -98,7 +98,7 @@ namespace MLAComments3
                 /// <summary>
                 /// Same steps; the log label is "Missing".
                 /// </summary>
-                public void Missing(Office.IRibbonControl control)
+                public void MissingHeading(Office.IRibbonControl control)
         {
 
             Array.Resize(ref CountsArray, TotalCounts + 1);

@@ -5,8 +5,6 @@ using System.Windows.Forms;
 using System.Reflection;
 using Extensibility;
 using Microsoft.Win32;
-using MLAComments3_Interfaces;
-using CustomComments_Interfaces;
 using System.IO;
 using CustomComments;
 
