@@ -96,13 +96,14 @@ namespace WordHost
                     break;
                 case "ribbon":
                     if (customUI != null)
-                        List(customUI, "");
+                        Try("ribbon", () => List(customUI, ""));
                     break;
                 case "select":
                     Console.WriteLine(document.Select(argument) ? "selected: " + argument : "not in the document: " + argument);
                     break;
                 case "click":
-                    Click(argument);
+                    if (customUI != null)
+                        Try(argument, () => Click(argument));
                     break;
                 case "show":
                     Show();
@@ -138,15 +139,19 @@ namespace WordHost
 
         void Click(string id)
         {
-            var element = customUI?.Descendants().Concat(menus.Values.SelectMany(m => m.Descendants()))
+            // Opens the visible dynamic menus, so that their buttons can be clicked too.
+            foreach (var menu in customUI.Descendants().Where(e => e.Attribute("getContent") != null).ToList())
+                if (Visible(new RibbonControl(menu)))
+                    Content(menu);
+            var element = customUI.Descendants().Concat(menus.Values.SelectMany(m => m.Descendants()))
                 .FirstOrDefault(e => (string)e.Attribute("id") == id && e.Attribute("onAction") != null);
             var control = element == null ? null : new RibbonControl(element);
             if (control == null || !Visible(control))
-                Console.WriteLine("no such button: " + id + " (a menu's buttons are there once `ribbon` has listed it)");
+                Console.WriteLine("no such button: " + id);
             else if (!Enabled(control))
                 Console.WriteLine(id + " is disabled");
             else
-                Try(id, () => Call((string)element.Attribute("onAction"), control));
+                Call((string)element.Attribute("onAction"), control);
         }
 
         void Show()
