@@ -68,9 +68,6 @@ namespace WordStandIn
             return true;
         }
 
-        public string SelectedText =>
-            (selectionComment?.Text ?? Text).Substring(selectionStart, selectionEnd - selectionStart);
-
         public string AnchorText(WordComment comment) => Text.Substring(comment.Start, comment.End - comment.Start);
 
         internal WordRange SelectionRange => new WordRange(selectionStart, selectionEnd);
