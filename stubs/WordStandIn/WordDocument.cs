@@ -72,6 +72,8 @@ namespace WordStandIn
 
         internal WordRange SelectionRange => new WordRange(selectionStart, selectionEnd);
 
+        internal bool SelectionInComment => selectionComment != null;
+
         internal WordComment AddComment(WordRange range, string text)
         {
             var comment = new WordComment(range.Start, range.End, text);
@@ -143,7 +145,9 @@ namespace WordStandIn
 
         public void TypeText(string Text) => document.TypeText(Text);
 
-        public Comment Add(Range Range, [Optional] ref object Text) =>
-            document.AddComment((WordRange)Range, Text as string ?? "");
+        // As in Word, a comment cannot be added on a range inside a comment.
+        public Comment Add(Range Range, [Optional] ref object Text) => document.SelectionInComment
+            ? throw new COMException("This method or property is not available because the object refers to a comment.", unchecked((int)0x800A11FD))
+            : document.AddComment((WordRange)Range, Text as string ?? "");
     }
 }

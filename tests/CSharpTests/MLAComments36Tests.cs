@@ -31,8 +31,10 @@ namespace CSharpTests
         [Fact]
         public void ClicksAreLoggedWhenTheLogFolderExistsAtLoad()
         {
-            var addIn = Connect<ConnectMLA36>(Paper(), logged: true);
+            var document = Paper();
+            var addIn = Connect<ConnectMLA36>(document, logged: true);
             addIn.ActiveVoice(null);
+            document.Select("history");
             addIn.MissingHeading(null);
             AssertLogged("ActiveVoice", "Missing");
         }

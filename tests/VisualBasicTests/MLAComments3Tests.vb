@@ -22,8 +22,10 @@ Public Class MLAComments3Tests
 
     <Fact>
     Public Sub ClicksAreLoggedWhenTheLogFolderExistsAtLoad()
-        Dim addIn = Connect(Of ConnectMLA37)(Paper(), AddressOf MakeLogFolder)
+        Dim document = Paper()
+        Dim addIn = Connect(Of ConnectMLA37)(document, AddressOf MakeLogFolder)
         addIn.Capitalize(Nothing)
+        document.Select("history")
         addIn.Comment(Nothing)
         AssertLogged("Capitalize", "Comment")
     End Sub

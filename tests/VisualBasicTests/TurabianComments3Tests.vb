@@ -63,8 +63,10 @@ Public Class TurabianComments3Tests
 
     <Fact>
     Public Sub ClicksAreLoggedWhenTheLogFolderExistsAtLoad()
-        Dim addIn = Connect(Of ConnectTur36)(Paper(), AddressOf MakeLogFolder)
+        Dim document = Paper()
+        Dim addIn = Connect(Of ConnectTur36)(document, AddressOf MakeLogFolder)
         addIn.TitlePageRequirements(Nothing)
+        document.Select("history")
         addIn.ParagraphTooLong(Nothing)
         AssertLogged("TitlePageRequirements", "ParagraphTooLong")
     End Sub
