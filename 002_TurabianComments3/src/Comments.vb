@@ -1,6 +1,7 @@
 Imports System.IO
 Imports System.Windows.Forms
 Imports Microsoft.Office.Core
+Imports <xmlns="http://schemas.microsoft.com/office/2006/01/customui">
 
 Namespace Global.CustomComments
     ''' <summary>
@@ -35,7 +36,7 @@ Namespace Global.CustomComments
         End Function
 
         Public Function RootMenuGetContent(ByVal control As IRibbonControl) As String
-            Dim menu = <menu xmlns="http://schemas.microsoft.com/office/2006/01/customui">
+            Dim menu = <menu>
                            <%= From index In Enumerable.Range(0, Saved.Count)
                                Select <button id=<%= "CustomComment" & index %> tag=<%= index %> label=<%= Saved(index).Key %> onAction="InsertCustomComment"/> %>
                        </menu>

@@ -27,6 +27,9 @@ namespace WordHost
 
     class Program : IRibbonUI
     {
+        // Word takes as ribbon controls only the elements in the customUI namespace.
+        static readonly XNamespace CustomUI = "http://schemas.microsoft.com/office/2006/01/customui";
+
         const string Help =
             "commands:\n" +
             "  ribbon          list the ribbon's controls, each with its enabled state\n" +
@@ -119,7 +122,7 @@ namespace WordHost
 
         void List(XElement parent, string indent)
         {
-            foreach (var element in parent.Elements())
+            foreach (var element in parent.Elements().Where(e => e.Name.Namespace == CustomUI))
             {
                 if (element.Attribute("id") == null)
                 {
@@ -140,10 +143,10 @@ namespace WordHost
         void Click(string id)
         {
             // Opens the visible dynamic menus, so that their buttons can be clicked too.
-            foreach (var menu in customUI.Descendants().Where(e => e.Attribute("getContent") != null).ToList())
+            foreach (var menu in Controls(customUI).Where(e => e.Attribute("getContent") != null).ToList())
                 if (Visible(new RibbonControl(menu)))
                     Content(menu);
-            var element = customUI.Descendants().Concat(menus.Values.SelectMany(m => m.Descendants()))
+            var element = Controls(customUI).Concat(menus.Values.SelectMany(Controls))
                 .FirstOrDefault(e => (string)e.Attribute("id") == id && e.Attribute("onAction") != null);
             var control = element == null ? null : new RibbonControl(element);
             if (control == null || !Visible(control))
@@ -153,6 +156,8 @@ namespace WordHost
             else
                 Call((string)element.Attribute("onAction"), control);
         }
+
+        static IEnumerable<XElement> Controls(XElement root) => root.Descendants().Where(e => e.Name.Namespace == CustomUI);
 
         void Show()
         {

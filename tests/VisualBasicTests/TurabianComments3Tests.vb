@@ -1,6 +1,7 @@
 Imports System.Windows.Forms
 Imports Microsoft.Office.Core
 Imports TurabianComments3
+Imports <xmlns:ui="http://schemas.microsoft.com/office/2006/01/customui">
 
 Public Class TurabianComments3Tests
     Private Const StatsFolder As String = "/tmp/gradestats-ftp/ftp/reviewer"
@@ -86,7 +87,7 @@ Public Class TurabianComments3Tests
         Dim document = Paper()
         Dim addIn = Connect(Of ConnectTur36)(document, AddressOf SaveThesisComment)
         Assert.True(addIn.RootMenuGetVisible(Nothing))
-        Dim buttons = XElement.Parse(addIn.RootMenuGetContent(Nothing)).Elements().ToList()
+        Dim buttons = XElement.Parse(addIn.RootMenuGetContent(Nothing)).<ui:button>.ToList()
         Assert.Equal({"Source", "Thesis"}, buttons.Select(Function(b) b.Attribute("label").Value))
         Assert.All(buttons, Sub(b) Assert.Equal("InsertCustomComment", b.Attribute("onAction").Value))
 
