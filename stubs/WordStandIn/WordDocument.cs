@@ -72,10 +72,11 @@ namespace WordStandIn
 
         internal WordRange SelectionRange => new WordRange(selectionStart, selectionEnd);
 
-        internal bool SelectionInComment => selectionComment != null;
-
+        // As in Word, a comment cannot be added on a range inside a comment.
         internal WordComment AddComment(WordRange range, string text)
         {
+            if (selectionComment != null)
+                throw new COMException("This method or property is not available because the object refers to a comment.", unchecked((int)0x800A11FD));
             var comment = new WordComment(range.Start, range.End, text);
             comments.Add(comment);
             selectionComment = comment;
@@ -145,9 +146,7 @@ namespace WordStandIn
 
         public void TypeText(string Text) => document.TypeText(Text);
 
-        // As in Word, a comment cannot be added on a range inside a comment.
-        public Comment Add(Range Range, [Optional] ref object Text) => document.SelectionInComment
-            ? throw new COMException("This method or property is not available because the object refers to a comment.", unchecked((int)0x800A11FD))
-            : document.AddComment((WordRange)Range, Text as string ?? "");
+        public Comment Add(Range Range, [Optional] ref object Text) =>
+            document.AddComment((WordRange)Range, Text as string ?? "");
     }
 }
