@@ -9,6 +9,7 @@ namespace Microsoft.Office.Interop.Word
     public interface _Application
     {
         Document ActiveDocument { get; }
+        Documents Documents { get; }
         Selection Selection { get; }
     }
 
@@ -21,6 +22,12 @@ namespace Microsoft.Office.Interop.Word
     public interface Document
     {
         string Name { get; }
+    }
+
+    [ComImport, Guid("0c0e8a5d-2f0b-4f55-9a43-7d1e6b2a9c31")]
+    public interface Documents
+    {
+        int Count { get; }
     }
 
     [ComImport, Guid("6eb2bc4f-d06d-4898-a038-01681bbfac7e")]

@@ -9,16 +9,23 @@ using Microsoft.Office.Interop.Word;
 
 namespace WordStandIn
 {
-    public class WordApplication : Application
+    public class WordApplication : Application, Documents
     {
         readonly WordDocument document;
 
+        // document is null when no document is open.
         public WordApplication(WordDocument document)
         {
             this.document = document;
         }
 
-        public Document ActiveDocument => document;
+        // As in Word, ActiveDocument fails while no document is open.
+        public Document ActiveDocument => document ??
+            throw new COMException("This command is not available because no document is open.", unchecked((int)0x800A1098));
+
+        public Documents Documents => this;
+
+        public int Count => document == null ? 0 : 1;
 
         public Selection Selection => new WordSelection(document);
     }
