@@ -11,8 +11,8 @@ Partial Public Class ConnectMLA37
         ' three clicks the fourth entry lands at index 3.
         ReDim Preserve CountsArray(TotalCounts)
         ' The timestamp is UTC. The trailing space in the format plus the separator puts two
-        ' spaces before the document name. ActiveDocument needs an open document.
-        CountsArray(TotalCounts) = "suggestcomment" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        ' spaces before the document name, which is empty when no document is open.
+        CountsArray(TotalCounts) = "suggestcomment" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim sPath As String
         sPath = "http://www.gradetool.example/gradeassist/suggest/"
@@ -36,7 +36,7 @@ Partial Public Class ConnectMLA37
 
     Public Sub helpbutton(ByVal control As IRibbonControl)
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim sPath As String
         sPath = "http://www.gradetool.example/gradeassist/contact/"
@@ -55,7 +55,7 @@ Partial Public Class ConnectMLA37
 
     Public Sub helpbutton2(ByVal control As IRibbonControl)
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton2" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton2" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim sPath As String
         sPath = "http://www.gradetool.example/gradeassist/faq/"
@@ -73,7 +73,7 @@ Partial Public Class ConnectMLA37
 
     Public Sub helpbutton3(ByVal control As IRibbonControl)
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton3" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton3" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim sPath As String
         sPath = "http://www.gradetool.example/gradeassist/products/"
@@ -91,7 +91,7 @@ Partial Public Class ConnectMLA37
 
     Public Sub helpbutton4(ByVal control As IRibbonControl)
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton4" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton4" & " " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim sPath As String
         sPath = "http://www.gradetool.example/gradeassist/renew/"
