@@ -142,9 +142,9 @@ Partial Public Class ConnectTur36
 			applicationObject.Selection.Range
 		selComments.Add(range)
 		applicationObject.Selection.TypeText("When writing citations in the notes-bibliography style, different parts " & _
-											 "of the citation are separated mainly by periods. When writing " & _
+											 "of the citation are separated mainly by commas. When writing " & _
 											 "in reference list style, the elements of the reference entry are " & _
-											 "mainly separated by commas (Turabian Chapter 16, 16.1.2, p. 146).")
+											 "mainly separated by periods (Turabian Chapter 16, 16.1.2, p. 146).")
 		If CountsValid Then
 			Dim w As New StreamWriter(FILE_NAME, True)
 			w.WriteLine(CountsArray(TotalCounts))
