@@ -130,7 +130,7 @@ Partial Public Class ConnectTur36
         ReDim Preserve CountsArray(0 To TotalCounts)
         CountsArray(TotalCounts) = "Comment " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
         applicationObject.Selection.Comments.Add(applicationObject.Selection.Range)
-        applicationObject.Selection.TypeText("Inserts a blank comment.")
+        applicationObject.Selection.TypeText("")
 
         If CountsValid Then
             Dim File As New StreamWriter(FILE_NAME, True)

@@ -53,6 +53,9 @@ Public Class TurabianComments3Tests
         document = Paper()
         Connect(Of ConnectTur36)(document).DiscreetDiscrete(Nothing)
         AssertCommented(document, "Discreet means prudent or circumspect. Discrete means separate or distinct.")
+        document = Paper()
+        Connect(Of ConnectTur36)(document).Comment(Nothing)
+        AssertCommented(document, "")
     End Sub
 
     <Fact>
