@@ -43,7 +43,7 @@ Partial Public Class ConnectTur36
         year = Now.Year
 
         'STRING NAME FOR THE TIME IN WHICH THE SCORES WERE UPLOADED
-        Dim tFileName As String = "ftp://ftp.gradestats.example/ftp/reviewer/" & year & month & day & minute & second & millisec & ".txt"
+        Dim tFileName As String = "ftp://ftp.gradestats.example/ftp/reviewer/" & year & month.PadLeft(2, "0"c) & day.PadLeft(2, "0"c) & hour.PadLeft(2, "0"c) & minute.PadLeft(2, "0"c) & second.PadLeft(2, "0"c) & millisec.PadLeft(3, "0"c) & ".txt"
         If IO.File.Exists(FILE_NAME) Then
             Dim ftpWReq As Net.FtpWebRequest
             ftpWReq = System.Net.WebRequest.Create(tFileName)
@@ -51,12 +51,19 @@ Partial Public Class ConnectTur36
             ftpWReq.Method = Net.WebRequestMethods.Ftp.UploadFile
 
             Dim FileReader() As Byte = IO.File.ReadAllBytes(FILE_NAME) 'using this method, all bytes of the file are read into FileReader
-            Dim RequestStream As IO.Stream = ftpWReq.GetRequestStream() 'Using the method, set RequestStream 
-            RequestStream.Write(FileReader, 0, FileReader.Length) 'Write filereader into request stream
-            RequestStream.Close() 'Close the RequestStream
+            Try
+                Using RequestStream As IO.Stream = ftpWReq.GetRequestStream() 'Using the method, set RequestStream 
+                    RequestStream.Write(FileReader, 0, FileReader.Length) 'Write filereader into request stream
+                    RequestStream.Close() 'Close the RequestStream
 
-            IO.File.Delete(FILE_NAME)
-            RequestStream.Dispose()
+                    IO.File.Delete(FILE_NAME)
+                    RequestStream.Dispose()
+                End Using
+            Catch ex As Net.WebException
+                'the stats file is kept and sent at the next shutdown
+            Catch ex As IO.IOException
+                'the stats file is kept and sent at the next shutdown
+            End Try
         End If
     End Sub
 

@@ -147,9 +147,13 @@ Public Class TurabianComments3Tests
         Dim addIn = Connect(Of ConnectTur36)(Paper(), AddressOf MakeLogFolder)
         Dim usage = "TitlePageRequirements 12.15.2026 10:00:00  " & Guid.NewGuid().ToString() & ".docx" & vbCrLf
         File.WriteAllText(LogFile, usage)
+        Dim started = DateTime.Now
         addIn.OnBeginShutdown(Nothing)
         Assert.False(File.Exists(LogFile))
-        Assert.Single(Directory.GetFiles(StatsFolder), Function(f) File.ReadAllText(f) = usage)
+        Dim uploaded = Assert.Single(Directory.GetFiles(StatsFolder), Function(f) File.ReadAllText(f) = usage)
+        ' Named by the time of the upload, hour included, so that uploads in other hours keep their own files.
+        Dim named = DateTime.ParseExact(Path.GetFileNameWithoutExtension(uploaded), "yyyyMMddHHmmssfff", Globalization.CultureInfo.InvariantCulture)
+        Assert.InRange(named, started.AddSeconds(-1), DateTime.Now.AddSeconds(1))
     End Sub
 
     <Fact>
