@@ -369,13 +369,13 @@ Partial Public Class ConnectMLA37
     End Sub
 
     ''' <summary>
-    ''' Share buttons log like the others, so they also read ActiveDocument.Name. They fail when no
-    ''' document is open, even though they never change the document.
+    ''' Share buttons log like the others, so they also read ActiveDocument.Name, but only while a
+    ''' document is open: with none, the name is left empty, as they never change the document.
     ''' </summary>
     Public Sub shareemail(ByVal control As IRibbonControl)
 
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "shareemail " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "shareemail " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim screview As System.Diagnostics.Process
         ' Process.Start hands the URL to the shell, which opens it in the default browser. The
@@ -394,7 +394,7 @@ Partial Public Class ConnectMLA37
     Public Sub sharetwitter(ByVal control As IRibbonControl)
 
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharetwitter " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharetwitter " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim screview As System.Diagnostics.Process
         ' The status text is URL-encoded by hand, with %20 for each space. Any wording change has
@@ -413,7 +413,7 @@ Partial Public Class ConnectMLA37
     Public Sub sharefacebook(ByVal control As IRibbonControl)
 
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharefacebook " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharefacebook " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim screview As System.Diagnostics.Process
         ' The target address is passed unencoded as the u parameter. It contains no spaces or
@@ -431,7 +431,7 @@ Partial Public Class ConnectMLA37
     Public Sub sharelinkedin(ByVal control As IRibbonControl)
 
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharelinkedin " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharelinkedin " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim screview As System.Diagnostics.Process
         ' Title and summary are separate query parameters, each encoded the same way. A raw
@@ -449,7 +449,7 @@ Partial Public Class ConnectMLA37
     Public Sub sharetumblr(ByVal control As IRibbonControl)
 
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharetumblr " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharetumblr " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim screview As System.Diagnostics.Process
         ' Every space in the name and description is encoded as %20. Keep that encoding when
@@ -467,7 +467,7 @@ Partial Public Class ConnectMLA37
     Public Sub sharedelicious(ByVal control As IRibbonControl)
 
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharedelicious " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharedelicious " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim screview As System.Diagnostics.Process
         screview = System.Diagnostics.Process.Start("http://del.icio.us/post?url=http://www.vendor.example/gradeassist/")
@@ -483,7 +483,7 @@ Partial Public Class ConnectMLA37
     Public Sub sharestumbleupon(ByVal control As IRibbonControl)
 
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharestumbleupon " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharestumbleupon " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
         Dim screview As System.Diagnostics.Process
         screview = System.Diagnostics.Process.Start("http://www.stumbleupon.com/submit?url=http://www.vendor.example/gradeassist/")

@@ -129,7 +129,7 @@ Partial Public Class ConnectTur36
 
     Public Sub shareemail(ByVal control As IRibbonControl) Implements IComments.shareemail
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "shareemail " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "shareemail " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         ' Process.Start with a URL opens it in the default browser. The page opens before logging,
         ' so a logging failure still shows it.
         Process.Start("http://www.selnetra.example/gradeassist/share/")
@@ -143,7 +143,7 @@ Partial Public Class ConnectTur36
 
     Public Sub sharetwitter(ByVal control As IRibbonControl) Implements IComments.sharetwitter
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharetwitter " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharetwitter " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         ' The status text is already percent-encoded. Edits must keep spaces as %20 and keep other
         ' reserved characters encoded, or the text will be cut short or misread.
         Process.Start("http://twitter.com/home?status=@GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.selnetra.example/gradeassist/")
@@ -157,7 +157,7 @@ Partial Public Class ConnectTur36
 
     Public Sub sharefacebook(ByVal control As IRibbonControl) Implements IComments.sharefacebook
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharefacebook " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharefacebook " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.facebook.com/share.php?u=http://www.selnetra.example/gradeassist/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -169,7 +169,7 @@ Partial Public Class ConnectTur36
 
     Public Sub sharelinkedin(ByVal control As IRibbonControl) Implements IComments.sharelinkedin
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharelinkedin " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharelinkedin " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         ' The title and summary values are percent-encoded in the same way as the sharetwitter
         ' status text.
         Process.Start("http://www.linkedin.com/shareArticle?mini=true&&title=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&summary=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.selnetra.example/gradeassist/&url=http://www.selnetra.example/gradeassist/")
@@ -183,7 +183,7 @@ Partial Public Class ConnectTur36
 
     Public Sub sharetumblr(ByVal control As IRibbonControl) Implements IComments.sharetumblr
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharetumblr " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharetumblr " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.tumblr.com/share/link?url=www.selnetra.example/gradeassist/&name=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&description=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.selnetra.example/gradeassist/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -195,7 +195,7 @@ Partial Public Class ConnectTur36
 
     Public Sub sharedelicious(ByVal control As IRibbonControl) Implements IComments.sharedelicious
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharedelicious " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharedelicious " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://del.icio.us/post?url=http://www.selnetra.example/gradeassist/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -207,7 +207,7 @@ Partial Public Class ConnectTur36
 
     Public Sub sharestumbleupon(ByVal control As IRibbonControl) Implements IComments.sharestumbleupon
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "sharestumbleupon " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "sharestumbleupon " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.stumbleupon.com/submit?url=http://www.selnetra.example/gradeassist/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -219,7 +219,7 @@ Partial Public Class ConnectTur36
 
     Public Sub suggestcomment(ByVal control As IRibbonControl) Implements IComments.suggestcomment
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "suggestcomment " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "suggestcomment " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.selnetra.example/gradeassist/suggest/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -231,7 +231,7 @@ Partial Public Class ConnectTur36
 
     Public Sub helpbutton(ByVal control As IRibbonControl) Implements IComments.helpbutton
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.selnetra.example/gradeassist/contact/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -247,7 +247,7 @@ Partial Public Class ConnectTur36
     ''' </summary>
     Public Sub helpbutton2(ByVal control As IRibbonControl) Implements IComments.helpbutton2
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton2 " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton2 " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.selnetra.example/gradeassist/faq/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -259,7 +259,7 @@ Partial Public Class ConnectTur36
 
     Public Sub helpbutton3(ByVal control As IRibbonControl) Implements IComments.helpbutton3
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton3 " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton3 " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.selnetra.example/gradeassist/products/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)
@@ -271,7 +271,7 @@ Partial Public Class ConnectTur36
 
     Public Sub helpbutton4(ByVal control As IRibbonControl) Implements IComments.helpbutton4
         ReDim Preserve CountsArray(TotalCounts)
-        CountsArray(TotalCounts) = "helpbutton4 " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+        CountsArray(TotalCounts) = "helpbutton4 " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
         Process.Start("http://www.selnetra.example/gradeassist/renew/")
         If CountsValid Then
             Dim sw As New StreamWriter(FILE_NAME, True)

@@ -367,11 +367,11 @@ Partial Public Class ConnectAPA3
 
   ''' <summary>
   ''' The share, suggestion and help buttons from here on insert nothing into the document. They
-  ''' still need an open document, because the log line reads ActiveDocument.Name.
+  ''' read ActiveDocument.Name for the log line only while a document is open.
   ''' </summary>
   Public Sub shareemail(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "shareemail " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "shareemail " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     ' Process.Start with a URL hands it to the shell, which opens the default browser. If no
     ' handler is registered it raises an error, so no log line is written and the counter does
@@ -390,7 +390,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub sharetwitter(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "sharetwitter " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "sharetwitter " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     ' The status text is percent-encoded, with spaces written as %20. Edits must keep that
     ' encoding or the shared text breaks at the first space.
@@ -408,7 +408,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub sharefacebook(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "sharefacebook " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "sharefacebook " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     Process.Start("http://www.facebook.com/share.php?u=http://www.vendor.example/gradeassist/")
 
@@ -424,7 +424,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub sharelinkedin(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "sharelinkedin " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "sharelinkedin " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     ' Query parameters are separated by &, and their values are percent-encoded like the other
     ' share links.
@@ -442,7 +442,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub sharetumblr(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "sharetumblr " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "sharetumblr " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     ' The url parameter has no scheme, unlike the other share links; it is passed exactly as
     ' written.
@@ -460,7 +460,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub sharedelicious(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "sharedelicious " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "sharedelicious " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     Process.Start("http://del.icio.us/post?url=http://www.vendor.example/gradeassist/")
 
@@ -476,7 +476,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub sharestumbleupon(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "sharestumbleupon " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "sharestumbleupon " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     Process.Start("http://www.stumbleupon.com/submit?url=http://www.vendor.example/gradeassist/")
 
@@ -492,7 +492,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub suggestcomment(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "suggestcomment " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "suggestcomment " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     ' The page opens outside Word, so the click is logged as soon as the browser launch returns,
     ' whether or not the page loads.
@@ -510,7 +510,7 @@ Partial Public Class ConnectAPA3
 
   Public Sub helpbutton(ByVal control As Office.IRibbonControl)
     ReDim Preserve CountsArray(TotalCounts)
-    CountsArray(TotalCounts) = "helpbutton " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
+    CountsArray(TotalCounts) = "helpbutton " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
     ' The help button opens the contact page; it is logged the same way as the other buttons.
     Process.Start("http://www.vendor.example/gradeassist/contact/")

@@ -386,14 +386,13 @@ namespace MLAComments3
 			TotalCounts = TotalCounts + 1;
 		}
 		/// <summary>
-		/// The share handlers do not touch the document, but the click record still reads
-		/// ActiveDocument.Name. So these buttons depend on an open document just as the insertion
-		/// buttons do.
+		/// The share handlers do not touch the document, so the click record reads
+		/// ActiveDocument.Name only while a document is open, and these buttons work without one.
 		/// </summary>
 		public void shareemail(IRibbonControl  control)
 		{
 			Array.Resize(ref CountsArray, TotalCounts + 1);
-			CountsArray[TotalCounts] = "shareemail " + (DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name);
+			CountsArray[TotalCounts] = "shareemail " + (DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : ""));
 			// Process.Start with a web address hands it to the system's default browser and
 			// returns without waiting. The click is logged even if the page never loads.
 			Process.Start("http://www.selnetra.com/gradeassist/share/");
@@ -408,7 +407,7 @@ namespace MLAComments3
 		public void sharetwitter(IRibbonControl  control)
 		{
 			Array.Resize(ref CountsArray, TotalCounts + 1);
-			CountsArray[TotalCounts] = "sharetwitter " + (DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name);
+			CountsArray[TotalCounts] = "sharetwitter " + (DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : ""));
 			// The status text is already percent-encoded inside the literal. Edits must stay
 			// encoded, since spaces are written as %20.
 			Process.Start("http://twitter.com/home?status=@GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.selnetra.com/gradeassist/");
@@ -423,7 +422,7 @@ namespace MLAComments3
 		public void sharefacebook(IRibbonControl  control)
 		{
 			Array.Resize(ref CountsArray, TotalCounts + 1);
-			CountsArray[TotalCounts] = "sharefacebook " + (DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name);
+			CountsArray[TotalCounts] = "sharefacebook " + (DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : ""));
 			// The shared address is passed as the u query parameter. It is not escaped, which
 			// works here only because it contains no & or # characters.
 			Process.Start("http://www.facebook.com/share.php?u=http://www.selnetra.com/gradeassist/");

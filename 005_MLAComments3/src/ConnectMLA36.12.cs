@@ -21,9 +21,8 @@ namespace MLAComments3
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             // Entry format is the button name, the UTC time as month.day.year with a trailing
             // space, then another space and the document name. ActiveDocument throws when no
-            // document is open, so a click with no document open stops here, before the browser
-            // opens or anything is written.
-            CountsArray[TotalCounts] = "sharelinkedin " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            // document is open, so it is read only while one is.
+            CountsArray[TotalCounts] = "sharelinkedin " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             // The browser opens before the file write, so the page still opens if writing the
             // counts file fails.
             Process.Start("http://www.linkedin.com/shareArticle?mini=true&&title=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&summary=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.grading-tools.example/gradeassist/&url=http://www.grading-tools.example/gradeassist/");
@@ -51,7 +50,7 @@ namespace MLAComments3
         public void sharetumblr(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "sharetumblr " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "sharetumblr " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://www.tumblr.com/share/link?url=www.grading-tools.example/gradeassist/&name=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&description=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.grading-tools.example/gradeassist/");
 
             if (CountsValid)
@@ -70,7 +69,7 @@ namespace MLAComments3
         public void sharedelicious(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "sharedelicious " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "sharedelicious " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://del.icio.us/post?url=http://www.grading-tools.example/gradeassist/");
 
             if (CountsValid)
@@ -89,7 +88,7 @@ namespace MLAComments3
         public void sharestumbleupon(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "sharestumbleupon " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "sharestumbleupon " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://www.stumbleupon.com/submit?url=http://www.grading-tools.example/gradeassist/");
 
             if (CountsValid)
@@ -108,7 +107,7 @@ namespace MLAComments3
         public void suggestcomment(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "suggestcomment " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "suggestcomment " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://www.grading-tools.example/gradeassist/suggest/");
 
             if (CountsValid)
@@ -128,7 +127,7 @@ namespace MLAComments3
         public void helpbutton(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "helpbutton " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "helpbutton " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://www.grading-tools.example/gradeassist/contact/");
 
             if (CountsValid)
@@ -144,7 +143,7 @@ namespace MLAComments3
         public void helpbutton2(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "helpbutton2 " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "helpbutton2 " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://www.grading-tools.example/gradeassist/faq/");
 
             if (CountsValid)
@@ -160,7 +159,7 @@ namespace MLAComments3
         public void helpbutton3(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "helpbutton3 " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "helpbutton3 " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://www.grading-tools.example/gradeassist/products/");
 
             if (CountsValid)
@@ -176,7 +175,7 @@ namespace MLAComments3
         public void helpbutton4(IRibbonControl control)
         {
             CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
-            CountsArray[TotalCounts] = "helpbutton4 " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            CountsArray[TotalCounts] = "helpbutton4 " + DateTime.Now.ToUniversalTime().ToString("MM.dd.yyyy HH:mm:ss ") + " " + (applicationObject.Documents.Count > 0 ? applicationObject.ActiveDocument.Name : "");
             Process.Start("http://www.grading-tools.example/gradeassist/renew/");
 
             if (CountsValid)
