@@ -19,7 +19,7 @@ namespace MLAComments3
         /// </summary>
         public void OverUnderUse(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "OverUnderUse " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -43,7 +43,7 @@ namespace MLAComments3
         /// </summary>
         public void ScientificUnitofMeasurement(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "ScientificUnitofMeasurement " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -67,7 +67,7 @@ namespace MLAComments3
         /// </summary>
         public void CommonJournalAbbreviations(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "CommonJournalAbbreviations " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -91,7 +91,7 @@ namespace MLAComments3
         /// </summary>
         public void RefNewPage(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefNewPage " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -115,7 +115,7 @@ namespace MLAComments3
         /// </summary>
         public void RefHeading(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefHeading " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -145,7 +145,7 @@ namespace MLAComments3
             // slots with the old entries copied in, so the array always holds exactly one entry
             // per use so far. For example, with TotalCounts at 3, the new array has 4 slots, and
             // entries 0 to 2 are kept.
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             // The new record goes in the last slot, TotalCounts, because the counter has not been
             // advanced yet. The timestamp is in UTC, and its format string ends in a space, so the
             // document name follows two spaces, as in "HangingIndent MM.dd.yyyy HH:mm:ss
@@ -184,7 +184,7 @@ namespace MLAComments3
         /// </summary>
         public void RefDoubleSpace(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefDoubleSpace " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -208,7 +208,7 @@ namespace MLAComments3
         /// </summary>
         public void RefReferenceMismatch(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefReferenceMismatch " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -233,7 +233,7 @@ namespace MLAComments3
         /// </summary>
         public void RefReferenceDetails(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefReferenceDetails " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -256,7 +256,7 @@ namespace MLAComments3
         /// </summary>
         public void RefGreatReferencePage(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefGreatReferencePage " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -279,7 +279,7 @@ namespace MLAComments3
         /// </summary>
         public void Alphabetical(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "Alphabetical " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -303,7 +303,7 @@ namespace MLAComments3
         /// </summary>
         public void SameAuthor(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "SameAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -327,7 +327,7 @@ namespace MLAComments3
         /// </summary>
         public void SameAuthorwithCoauthors(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "SameAuthorwithCoauthors " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -351,7 +351,7 @@ namespace MLAComments3
         /// </summary>
         public void RefNoAuthor(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefNoAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -375,7 +375,7 @@ namespace MLAComments3
         /// </summary>
         public void OrganizationAuthor(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "OrganizationAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -399,7 +399,7 @@ namespace MLAComments3
         /// </summary>
         public void RefSourceInappropriate(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefSourceInappropriate " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -423,7 +423,7 @@ namespace MLAComments3
         /// </summary>
         public void RefPunctuation(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefPunctuation " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -447,7 +447,7 @@ namespace MLAComments3
         /// </summary>
         public void RefAuthorName(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefAuthorName " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -471,7 +471,7 @@ namespace MLAComments3
         /// </summary>
         public void RefMultipleAuthors(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefMultipleAuthors " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -495,7 +495,7 @@ namespace MLAComments3
         /// </summary>
         public void RefOrganizationAuthor(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefOrganizationAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -519,7 +519,7 @@ namespace MLAComments3
         /// </summary>
         public void RefRefNoAuthor(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefRefNoAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
@@ -543,7 +543,7 @@ namespace MLAComments3
         /// </summary>
         public void RefAuthorEditors(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefAuthorEditors " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;

@@ -23,7 +23,7 @@ namespace MLAComments3
 			// CopyArray keeps the existing entries and returns an array one slot longer, so
 			// TotalCounts always indexes the new last slot. For example, when TotalCounts is 2 the
 			// array becomes length 3, this call fills index 2, and the counter then moves to 3.
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			// The entry is the handler name, the UTC time and the document name, joined by spaces.
 			// The format string ends in a space and another space is added after it, so the time
 			// and the document name are separated by two spaces. Log readers that split on single
@@ -59,7 +59,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PassiveVoice(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PassiveVoice" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -79,7 +79,7 @@ namespace MLAComments3
 		/// </summary>
 		public void UsePastTense(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "UsePastTense" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -99,7 +99,7 @@ namespace MLAComments3
 		/// </summary>
 		public void UsePresentTense(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "UsePresentTense" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -119,7 +119,7 @@ namespace MLAComments3
 		/// </summary>
 		public void UseFutureTense(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "UseFutureTense" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -139,7 +139,7 @@ namespace MLAComments3
 		/// </summary>
 		public void UseConsistentTense(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "UseConsistentTense" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -159,7 +159,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctPeriods(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctPeriods" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -179,7 +179,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctCommas(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctCommas" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -200,7 +200,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctExclmationMark(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctExclmationMark" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -220,7 +220,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctColons(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctColons" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -240,7 +240,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctSemicolons(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctSemicolons" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -260,7 +260,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctSingleQuote(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctSingleQuote" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -280,7 +280,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctDoubleQuote(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctDoubleQuote" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -300,7 +300,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctApostrophe(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctApostrophe" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -322,7 +322,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctParentheses(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctParentheses" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -342,7 +342,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctBrackets(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctBrackets" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -362,7 +362,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctHyphen(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctHyphen" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -382,7 +382,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctEnDash(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctEnDash" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -402,7 +402,7 @@ namespace MLAComments3
 		/// </summary>
 		public void PunctEmDash(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "PunctEmDash" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -422,7 +422,7 @@ namespace MLAComments3
 		/// </summary>
 		public void Spelling(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "Spelling" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -442,7 +442,7 @@ namespace MLAComments3
 		/// </summary>
 		public void Singular(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "Singular" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;
@@ -462,7 +462,7 @@ namespace MLAComments3
 		/// </summary>
 		public void Plural(IRibbonControl control)
 		{
-			CountsArray = (string[])Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+			CountsArray = (string[])Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
 			CountsArray[TotalCounts] = "Plural" + " " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 			Comments comments = applicationObject.Selection.Comments;
 			Range range = applicationObject.Selection.Range;

@@ -27,7 +27,7 @@ namespace MLAComments3
             // the log grows by exactly one slot per click. The new last index equals TotalCounts,
             // which the next line writes to. For example, after three earlier clicks TotalCounts
             // is 3, the array becomes length 4, and the entry goes in slot 3.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             // Each entry is the handler name, the UTC time as "MM.dd.yyyy HH:mm:ss " and the
             // active document's name. The format string ends in a space and a further " " is
             // appended, so two spaces separate the time from the name. The entry is built before
@@ -67,7 +67,7 @@ namespace MLAComments3
         {
             // Same growth by one slot as in InrodcutoryParagraph. The new slot index equals
             // TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "SupportMainPoints " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -91,7 +91,7 @@ namespace MLAComments3
         public void Revise(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "Revise " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -115,7 +115,7 @@ namespace MLAComments3
         public void CitationsParenthetical(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationsParenthetical " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -136,7 +136,7 @@ namespace MLAComments3
         public void CitationWithinText(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationWithinText " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -157,7 +157,7 @@ namespace MLAComments3
         public void CitationsGeneralRule(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationsGeneralRule " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -178,7 +178,7 @@ namespace MLAComments3
         public void CitationMultipleWorks(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationMultipleWorks " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -199,7 +199,7 @@ namespace MLAComments3
         public void CitationSameParagraph(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationSameParagraph " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -220,7 +220,7 @@ namespace MLAComments3
         public void CiteInsidePunctuation(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CiteInsidePunctuation " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -241,7 +241,7 @@ namespace MLAComments3
         public void AsCitedIn(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "AsCitedIn " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -264,7 +264,7 @@ namespace MLAComments3
         public void SameSurname(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "SameSurname " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -285,7 +285,7 @@ namespace MLAComments3
         public void CitationVolume(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationVolume " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -306,7 +306,7 @@ namespace MLAComments3
         public void UnknownAuthor(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "UnknownAuthor " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -327,7 +327,7 @@ namespace MLAComments3
         public void CitationFirstName(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationFirstName " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -348,7 +348,7 @@ namespace MLAComments3
         public void CitationFormalName(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationFormalName " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -369,7 +369,7 @@ namespace MLAComments3
         public void CitationInformalName(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationInformalName " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -390,7 +390,7 @@ namespace MLAComments3
         public void CitationNeeded(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationNeeded " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -411,7 +411,7 @@ namespace MLAComments3
         public void CitationMismatch(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "CitationMismatch " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -432,7 +432,7 @@ namespace MLAComments3
         public void TitleofWork(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "TitleofWork " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -453,7 +453,7 @@ namespace MLAComments3
         public void ShortenedTitle(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "ShortenedTitle " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
@@ -474,7 +474,7 @@ namespace MLAComments3
         public void ItalicizedTitle(IRibbonControl control)
         {
             // Grows the log by one slot at index TotalCounts.
-            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]));
+            CountsArray = ((string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]));
             CountsArray[TotalCounts] = "ItalicizedTitle " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 

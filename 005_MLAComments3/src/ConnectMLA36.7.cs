@@ -25,16 +25,16 @@ namespace MLAComments3
 			// example, after 3 clicks TotalCounts is 3, the array grows to length 4, and this
 			// click fills index 3. checked makes an int overflow throw instead of wrapping to a
 			// negative length.
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
             // The record is the handler name, the UTC time and the document name. The format
             // string ends in a space and another space is then appended, so two spaces separate
             // the time from the name. ActiveDocument fails when no document is open, which happens
             // before any comment is added.
-            CountsArray[this.TotalCounts] = "TitleinQuotes " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
+            CountsArray[this.TotalCounts] = "TitleinQuotes " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             // Comments is read from the selection, and the range passed to Add is that same
             // selection, so the comment is anchored to the text the teacher highlighted.
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			// Type.Missing leaves the optional comment text unset, so Add creates an empty comment
 			// that TypeText fills next.
 			Object Missing = Type.Missing;
@@ -43,7 +43,7 @@ namespace MLAComments3
 			// comment, so the typed text lands in the comment. Without this step TypeText would
 			// overwrite the highlighted text in the paper.
 			commentsApplication.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("Titles should be in quotation marks when the title is a piece of a larger work such as a journal article, magazine article, story, poem, lecture, television episode, etc.)(MLA Chapter 3, 3.6.3, 89).  ");
+			applicationObject.Selection.TypeText("Titles should be in quotation marks when the title is a piece of a larger work such as a journal article, magazine article, story, poem, lecture, television episode, etc.)(MLA Chapter 3, 3.6.3, 89).  ");
             // Only the current record is appended, so the file grows one line per click. The
             // in-memory array grows whether or not logging is on.
             if (CountsValid)
@@ -66,16 +66,16 @@ namespace MLAComments3
         {
 			// Grows the array to TotalCounts + 1, keeping earlier records, so this click owns
 			// index TotalCounts.
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "Scripture " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "Scripture " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication1 = comments;
 			// The empty comment is created first so the following TypeText writes into it rather
 			// than over the selected text.
 			commentsApplication1.Add(range, ref Missing);
-			(((_Application)applicationObject)).Selection.TypeText("Italics and Quotations are not used when scripture writings are cited in text (MLA Chapter 3, 3.6.5, 91).  ");
+			applicationObject.Selection.TypeText("Italics and Quotations are not used when scripture writings are cited in text (MLA Chapter 3, 3.6.5, 91).  ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -91,15 +91,15 @@ namespace MLAComments3
 		/// </summary>
 		public void FootnotesConcise(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "FootnotesConcise " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "FootnotesConcise " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication2 = comments;
 			// Adding the comment before typing keeps the text out of the student's paper.
 			commentsApplication2.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("Footnotes are used to strengthen a paper. They should be concise and contain only necessary information (MLA Chapter 6.5, 6.5, 230-31).");
+			applicationObject.Selection.TypeText("Footnotes are used to strengthen a paper. They should be concise and contain only necessary information (MLA Chapter 6.5, 6.5, 230-31).");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -114,15 +114,15 @@ namespace MLAComments3
 		/// </summary>
 		public void FootnoteOneThought(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray ,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "FootnoteOneThought " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray ,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "FootnoteOneThought " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication3 = comments;
 			// Add before TypeText, so the rule text goes into the new comment.
 			commentsApplication3.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("A footnote should convey one specific, basic thought, not several complex thoughts (MLA Chapter 6.5, 6.5,  230-31).");
+			applicationObject.Selection.TypeText("A footnote should convey one specific, basic thought, not several complex thoughts (MLA Chapter 6.5, 6.5,  230-31).");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -136,15 +136,15 @@ namespace MLAComments3
 		/// </summary>
 		public void FootnoteLabels(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "FootnoteLabels " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "FootnoteLabels " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication4 = comments;
 			// The selection moves into the new comment here; the typing below depends on it.
 			commentsApplication4.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("Footnotes should be labeled by Arabic numerals that match the Arabic numerals in the text (MLA Chapter 6.5, 6.5, p. 230-31).");
+			applicationObject.Selection.TypeText("Footnotes should be labeled by Arabic numerals that match the Arabic numerals in the text (MLA Chapter 6.5, 6.5, p. 230-31).");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -160,15 +160,15 @@ namespace MLAComments3
         {
             // Resizes to exactly TotalCounts + 1 entries, so the array length always equals the
             // click count after the increment below.
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, (Array)new string[checked(TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "Required " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[checked(TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "Required " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication5 = comments;
 			// Creates the empty comment that TypeText fills.
 			commentsApplication5.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("When quoting in the text make sure to cite both the author name and the inclusive page number either by citing them parenthetically after the quote or by citing the author before or after introducing the quote and then including the page number at the end of the sentence in parentheses (MLA Chapter 6, 6.3, 216-17). ");
+			applicationObject.Selection.TypeText("When quoting in the text make sure to cite both the author name and the inclusive page number either by citing them parenthetically after the quote or by citing the author before or after introducing the quote and then including the page number at the end of the sentence in parentheses (MLA Chapter 6, 6.3, 216-17). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -183,15 +183,15 @@ namespace MLAComments3
 		/// </summary>
 		public void InTextQuotations(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "InTextQuotations " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "InTextQuotations " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication6 = comments;
 			// Comment first, then text, so the document body is not changed.
 			commentsApplication6.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("An in-text quotation should integrate effectively into the sentence and/or paragraph structure of your paper and should appear within double quotation marks.");
+			applicationObject.Selection.TypeText("An in-text quotation should integrate effectively into the sentence and/or paragraph structure of your paper and should appear within double quotation marks.");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -205,15 +205,15 @@ namespace MLAComments3
 		/// </summary>
 		public void BlockQuotes(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "BlockQuotes " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "BlockQuotes " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication7 = comments;
 			// The typed rule goes into this comment because Add moves the selection into it.
 			commentsApplication7.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("When quoting a passage that is more than four lines long, set outside of text by starting the quote on a new line, indenting one inch, double spacing, and omitting the surrounding quotation marks (Chapter 3, 3.7.2, 93-4). ");
+			applicationObject.Selection.TypeText("When quoting a passage that is more than four lines long, set outside of text by starting the quote on a new line, indenting one inch, double spacing, and omitting the surrounding quotation marks (Chapter 3, 3.7.2, 93-4). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -227,14 +227,14 @@ namespace MLAComments3
 		/// </summary>
 		public void LongQuotesProse(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "LongQuotesProse " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "LongQuotesProse " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication8 = comments;
 			commentsApplication8.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("When quoting prose that is less than or equal to four lines long, incorporate it into the text with quote marks (MLA Chapter 3, 3.7.2, 93). ");
+			applicationObject.Selection.TypeText("When quoting prose that is less than or equal to four lines long, incorporate it into the text with quote marks (MLA Chapter 3, 3.7.2, 93). ");
 		    // Logging is skipped when CountsValid is false, but the record still stays in
 		    // CountsArray.
 		    if (CountsValid)
@@ -250,15 +250,15 @@ namespace MLAComments3
 		/// </summary>
 		public void LongQuotesPoetry(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "LongQuotesPoetry " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "LongQuotesPoetry " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication9 = comments;
 			// Add before TypeText so the long rule text is not typed into the paper.
 			commentsApplication9.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("Incorporate quotations of poetry in text unless the quote is more than three lines, if the poetry being quoted is more than three lines start a new line, indent one inch, double space, and add no quotation marks. When putting several lines together in a quote use a slash( / ) to indicate the end of each line (Chapter 3, 3.7.3, 95). ");
+			applicationObject.Selection.TypeText("Incorporate quotations of poetry in text unless the quote is more than three lines, if the poetry being quoted is more than three lines start a new line, indent one inch, double space, and add no quotation marks. When putting several lines together in a quote use a slash( / ) to indicate the end of each line (Chapter 3, 3.7.3, 95). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -272,15 +272,15 @@ namespace MLAComments3
 		/// </summary>
 		public void LongQuotesDialogue(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "LongQuotesDialogue " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "LongQuotesDialogue " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication10 = comments;
 			// Creates the comment that receives the dialogue rule text.
 			commentsApplication10.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("Quotations of dialogue between characters should be in a quote set off from the text. Write each character’s name in all capital letters indented one inch and followed by a period and then quote the line for that character. Indent each line that is continued in that character’s speech a quarter of an inch to show the original character is still speaking. Start a new line and use the same rules of indentation for each subsequent character involved in the dialogue (MLA Chapter 3, 3.7.4, 96-7). ");
+			applicationObject.Selection.TypeText("Quotations of dialogue between characters should be in a quote set off from the text. Write each character’s name in all capital letters indented one inch and followed by a period and then quote the line for that character. Indent each line that is continued in that character’s speech a quarter of an inch to show the original character is still speaking. Start a new line and use the same rules of indentation for each subsequent character involved in the dialogue (MLA Chapter 3, 3.7.4, 96-7). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -294,15 +294,15 @@ namespace MLAComments3
 		/// </summary>
 		public void InsidePunctuation(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray, (Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "InsidePunctuation " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray, new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "InsidePunctuation " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication11 = comments;
 			// The selection is inside the new comment after this call.
 			commentsApplication11.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("For quotes less than four lines the citation should appear after the quotation mark and before the punctuation (MLA Chapter 3, 3.7.2, 93).");
+			applicationObject.Selection.TypeText("For quotes less than four lines the citation should appear after the quotation mark and before the punctuation (MLA Chapter 3, 3.7.2, 93).");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -317,14 +317,14 @@ namespace MLAComments3
 		/// </summary>
 		public void AfterPunctuation(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "AfterPunctuation " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "AfterPunctuation " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
             var commentsApplication12 = comments;
 			commentsApplication12.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("For block quotes cite the source in parentheses following the quote punctuation (MLA Chapter 3, 3.7.2, 94).");
+			applicationObject.Selection.TypeText("For block quotes cite the source in parentheses following the quote punctuation (MLA Chapter 3, 3.7.2, 94).");
             if (CountsValid)
             {
                 // Opened in append mode, so each click adds one line at the end of the log.
@@ -339,15 +339,15 @@ namespace MLAComments3
 		/// </summary>
 		public void QuoteChanges(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "QuoteChanges " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "QuoteChanges " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication13 = comments;
 			// Comment first so the rule text does not replace the selected quotation.
 			commentsApplication13.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("All direct quotations must be quoted exactly as written in original source with the exception of changing the first letter of the first word quoted to a capital letter.  All other changes or omissions from the exact original source when quoting must be indicated (MLA, Chapter 3, 3.7.1, 92-3 and 3.7.6, 101). ");
+			applicationObject.Selection.TypeText("All direct quotations must be quoted exactly as written in original source with the exception of changing the first letter of the first word quoted to a capital letter.  All other changes or omissions from the exact original source when quoting must be indicated (MLA, Chapter 3, 3.7.1, 92-3 and 3.7.6, 101). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -361,16 +361,16 @@ namespace MLAComments3
 		/// </summary>
 		public void QuotationwithinaQuote(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "QuotationwithinaQuote " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "QuotationwithinaQuote " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication14 = comments;
 			// Add before TypeText; the typed text relies on the selection being inside the
 			// comment.
 			commentsApplication14.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("When adding a quote that itself includes a quote, the overall quote should be surrounded by double quotes ( ꞌꞌ ) while the quote-within should be offset by single quotes ( ‘ ) (MLA Chapter 3, 3.7.7, 102). ");
+			applicationObject.Selection.TypeText("When adding a quote that itself includes a quote, the overall quote should be surrounded by double quotes ( ꞌꞌ ) while the quote-within should be offset by single quotes ( ‘ ) (MLA Chapter 3, 3.7.7, 102). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -384,15 +384,15 @@ namespace MLAComments3
 		/// </summary>
 		public void QuoteEllipses(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "QuoteEllipses " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "QuoteEllipses " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication15 = comments;
 			// Creates the empty comment that receives the ellipsis rule.
 			commentsApplication15.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("An ellipsis ( … ) can be used to signify an omission of a word, sentence, or phrase from a quote (MLA, Chapter 3, 3.7.5, 97-100).");
+			applicationObject.Selection.TypeText("An ellipsis ( … ) can be used to signify an omission of a word, sentence, or phrase from a quote (MLA, Chapter 3, 3.7.5, 97-100).");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -406,15 +406,15 @@ namespace MLAComments3
 		/// </summary>
 		public void QuoteMeaning(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "QuoteMeaning " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "QuoteMeaning " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication16 = comments;
 			// The selection moves into the comment, which is where the rule text is typed.
 			commentsApplication16.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("Ensure that any changes or omissions to quotes do not alter the meaning intended by the author of the original passage (MLA, Chapter 3, 3.7.5, 97-100). ");
+			applicationObject.Selection.TypeText("Ensure that any changes or omissions to quotes do not alter the meaning intended by the author of the original passage (MLA, Chapter 3, 3.7.5, 97-100). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -428,15 +428,15 @@ namespace MLAComments3
 		/// </summary>
 		public void QuoteShorten(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "QuoteShorten " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "QuoteShorten " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication17 = comments;
 			// Comment first so the rule text is not typed over the quotation.
 			commentsApplication17.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("This quote includes material that is off-topic, filler, or unnecessary. Edit it to remove superfluous text while maintaining the author’s original meaning (MLA, Chapter 3, 3.7.5, 97-100). ");
+			applicationObject.Selection.TypeText("This quote includes material that is off-topic, filler, or unnecessary. Edit it to remove superfluous text while maintaining the author’s original meaning (MLA, Chapter 3, 3.7.5, 97-100). ");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -451,14 +451,14 @@ namespace MLAComments3
 		/// </summary>
 		public void IntegrateQuote(IRibbonControl control)
         {
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "IntegrateQuote " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "IntegrateQuote " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication18 = comments;
 			commentsApplication18.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("Integrate this quote into the sentence so that it makes sense and is grammatically correct.");
+			applicationObject.Selection.TypeText("Integrate this quote into the sentence so that it makes sense and is grammatically correct.");
 			// Only this click's record, at index TotalCounts, is written to the log.
 			if (CountsValid)
             {
@@ -474,15 +474,15 @@ namespace MLAComments3
 		/// </summary>
 		public void IntroPhraseComma(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "IntroPhraseComma " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "IntroPhraseComma " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication19 = comments;
 			// Add before TypeText keeps the typed rule inside the comment.
 			commentsApplication19.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("A phrase that introduces a quote should be followed by a comma.");
+			applicationObject.Selection.TypeText("A phrase that introduces a quote should be followed by a comma.");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);
@@ -496,15 +496,15 @@ namespace MLAComments3
 		/// </summary>
 		public void IntroClauseColon(IRibbonControl control)
 		{
-			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray ((Array) CountsArray,(Array) new string[checked (this.TotalCounts + 1)]);
-			CountsArray[TotalCounts] = "IntroClauseColon " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + (string) ((Document) applicationObject.ActiveDocument).Name;
-            Microsoft.Office.Interop.Word.Comments comments = ((_Application)applicationObject).Selection.Comments;
-			Range range = ((_Application)applicationObject).Selection.Range;
+			CountsArray = (string[]) Microsoft.VisualBasic.CompilerServices.Utils.CopyArray (CountsArray,new string[checked (this.TotalCounts + 1)]);
+			CountsArray[TotalCounts] = "IntroClauseColon " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+			Range range = applicationObject.Selection.Range;
 			Object Missing = Type.Missing;
 			var commentsApplication20 = comments;
 			// Creates the comment that the following TypeText fills.
 			commentsApplication20.Add(range, ref Missing);
-			((_Application)applicationObject).Selection.TypeText("A clause that introduces a quote should be followed by a colon.");
+			applicationObject.Selection.TypeText("A clause that introduces a quote should be followed by a colon.");
             if (CountsValid)
             {
                 var fileCounts = new StreamWriter(FILE_NAME, true);

@@ -30,7 +30,7 @@ namespace MLAComments3
             // ReDim Preserve style). For example, with TotalCounts at 3 the new array has length
             // 4, entries 0 to 2 are copied and slot 3 is free. Nothing is ever removed, so the
             // array holds every use in this session.
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             // The entry starts with the method name, not the comment text, and uses UTC time. The
             // format string ends in a space and another space is concatenated, so two spaces
             // separate the time from the document name. ActiveDocument throws when no document is
@@ -86,7 +86,7 @@ namespace MLAComments3
         /// </summary>
         public void Nice(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "Nice " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -118,7 +118,7 @@ namespace MLAComments3
         /// </summary>
         public void Good(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "Good " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -148,7 +148,7 @@ namespace MLAComments3
         /// </summary>
         public void Excellent(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "Excellent " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -178,7 +178,7 @@ namespace MLAComments3
         /// </summary>
         public void GreatPoint(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "GreatPoint " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -205,7 +205,7 @@ namespace MLAComments3
 
         public void Ilike(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "Ilike " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments wdComments = applicationObject.Selection.Comments;
             Word.Range wdCommentRange = applicationObject.Selection.Range;
@@ -235,7 +235,7 @@ namespace MLAComments3
         /// </summary>
         public void GoodRationale(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "GoodRationale " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -265,7 +265,7 @@ namespace MLAComments3
         /// </summary>
         public void NiceSentence(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "NiceSentence " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -294,7 +294,7 @@ namespace MLAComments3
         /// </summary>
         public void ReallyGoodWord(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "ReallyGoodWord " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -324,7 +324,7 @@ namespace MLAComments3
         /// </summary>
         public void Elaborate(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "Elaborate " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -355,7 +355,7 @@ namespace MLAComments3
         /// </summary>
         public void EditDelete(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditDelete " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments wdComments = applicationObject.Selection.Comments;
             Word.Range wdCommentRange = applicationObject.Selection.Range;
@@ -385,7 +385,7 @@ namespace MLAComments3
         /// </summary>
         public void EditAddSpace(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditAddSpace " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -416,7 +416,7 @@ namespace MLAComments3
         /// </summary>
         public void EditRemoveextraspace(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditRemoveextraspace " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -446,7 +446,7 @@ namespace MLAComments3
         /// </summary>
         public void EditPeriod(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditPeriod " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -476,7 +476,7 @@ namespace MLAComments3
         /// </summary>
         public void EditComma(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditComma " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -505,7 +505,7 @@ namespace MLAComments3
         /// </summary>
         public void EditQuestionMark(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditQuestionMark " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -535,7 +535,7 @@ namespace MLAComments3
         /// </summary>
         public void EditExclmationMark(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             // The log token keeps the method's spelling, not the typed wording "exclamation".
             CountsArray[TotalCounts] = "EditExclmationMark " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
@@ -566,7 +566,7 @@ namespace MLAComments3
         /// </summary>
         public void EditColon(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditColon " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -596,7 +596,7 @@ namespace MLAComments3
         /// </summary>
         public void EditSemicolon(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditSemicolon " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -626,7 +626,7 @@ namespace MLAComments3
         /// </summary>
         public void EditSingleQuote(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditSingleQuote " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -656,7 +656,7 @@ namespace MLAComments3
         /// </summary>
         public void EditDoubleQuotation(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditDoubleQuotation " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -685,7 +685,7 @@ namespace MLAComments3
         /// </summary>
         public void EditApostrophe(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditApostrophe " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
@@ -714,7 +714,7 @@ namespace MLAComments3
         /// </summary>
         public void EditParentheses(Microsoft.Office.Core.IRibbonControl control)
         {
-            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray((Array)CountsArray, new string[TotalCounts + 1]);
+            CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "EditParentheses " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
             Word.Comments wdComments = applicationObject.Selection.Comments;
