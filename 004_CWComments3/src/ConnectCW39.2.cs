@@ -33,15 +33,15 @@ namespace CWComments3
              CountsArray[TotalCounts] = "CommonAbbreviations " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             // The comment collection is taken from the current selection so the new comment
             // anchors where the instructor selected text.
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             // Comments.Add takes its text argument by reference, so the omitted value must be held
             // in a local object rather than passed inline.
             object Missing = System.Reflection.Missing.Value;
             // The comment is created empty, and Word leaves the selection inside the new comment.
             // That is what makes the following TypeText write the feedback into the comment
             // instead of over the student's text. TypeText must stay after Add.
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             // This runs against the selection, so anything placed between Add and this call that
             // moves the selection would send the feedback into the document body.
             applicationObject.Selection.TypeText("Abbreviations must fully be explained with the exception of those that are found as words in the dictionary.");
@@ -71,10 +71,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "AbbBeginningaSentence " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             // Typed into the comment created just above; the selection is inside that comment at
             // this point.
             applicationObject.Selection.TypeText("When beginning a sentence, always use the written form (as opposed to an abbreviated form) of a word. When writing out the written word of the abbreviation at the beginning of a sentence the first letter should be capitalized in every part of the replacing word (e.g., S-Adenosyl).");
@@ -94,10 +94,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
              CountsArray[TotalCounts] = "LatinAbbreviations " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("Latin abbreviations are acceptable for use within parenthetical notation in a paper, but in text, Latin abbreviations are typically not be used and should be written out so as not to take away from the professional manner of the writing.");
             if (CountsValid)
             {
@@ -115,11 +115,11 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
              CountsArray[TotalCounts] = "AbbPlural " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
-            // Must follow comments2.Add so the text lands inside the new comment.
+            comments.Add(range, ref Missing);
+            // Must follow comments.Add so the text lands inside the new comment.
             applicationObject.Selection.TypeText("When using the plural form of an abbreviation, do not use an apostrophe; only add an S (not in italics) to the end of the abbreviation M330.");
             if (CountsValid)
             {
@@ -136,10 +136,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "OverUnderUse " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("Avoid overuse or underuse of abbreviations.");
             if (CountsValid)
             {
@@ -156,10 +156,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
              CountsArray[TotalCounts] = "ScientificUnitofMeasurement " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("If a scientific unit of measurement is used following a numerical value, then abbreviations and symbols can be used; otherwise the units of measurements should be written out.");
             if (CountsValid)
             {
@@ -176,10 +176,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "CommonJournalAbbreviations " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("The best rule of thumb is to assume that the reader is not familiar with the abbreviation and to write the word out the first time it appears, regardless of what scientific journal recognizes it.");
             if (CountsValid)
             {
@@ -197,10 +197,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefNewPage " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("The bibliography typically starts on a separate page.");
             if (CountsValid)
             {
@@ -218,10 +218,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
              CountsArray[TotalCounts] = "RefHeading " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("The bibliography should have a heading consistent with the writing style required for the assignment. ");
             if (CountsValid)
             {
@@ -239,10 +239,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "HangingIndent " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("The bibliography should be in hanging indent format.");
             if (CountsValid)
             {
@@ -259,10 +259,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefDoubleSpace " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("The bibliography should be double-spaced.");
             if (CountsValid)
             {
@@ -279,10 +279,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefReferenceMismatch " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("This reference does not have a corresponding citation in your paper. This may be due to oversight or you may have not included all of the authors in the citation or reference listing.");
             if (CountsValid)
             {
@@ -299,10 +299,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
              CountsArray[TotalCounts] = "RefReferenceDetails " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("The references should be sufficient to back up the research but do not need to be tedious and unnecessarily lengthy.");
             if (CountsValid)
             {
@@ -320,10 +320,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefGreatReferencePage " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("Great reference page!");
             if (CountsValid)
             {
@@ -340,10 +340,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "Alphabetical " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("The order of the bibliography should be alphabetical by last name, letter by letter.");
             if (CountsValid)
             {
@@ -360,10 +360,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "SameAuthor " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("If there are multiple works by the same author(s), then order by year from earliest to latest. ");
             if (CountsValid)
             {
@@ -380,10 +380,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "SameAuthorwithCoauthors " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("Entries with one author should come before entries with that same author and multiple other authors. ");
             if (CountsValid)
             {
@@ -400,10 +400,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "SameAuthorsSameYear " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("Works published in the same year by the same authors are arranged alphabetically by the first significant word in the title. If the works are a part of a series they are arranged in the order of the series. ");
             if (CountsValid)
             {
@@ -420,10 +420,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefNoAuthor " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("Works with no author should be alphabetized by the first significant word in the title.");
             if (CountsValid)
             {
@@ -440,10 +440,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "OrganizationAuthor " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("Work with an organization listed as the author should be placed in alphabetical order by the first significant word in the organization name.");
             if (CountsValid)
             {
@@ -460,10 +460,10 @@ namespace CWComments3
         {
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefSourceInappropriate " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
             applicationObject.Selection.TypeText("This source is not appropriate for this paper.");
             if (CountsValid)
             {
@@ -482,10 +482,10 @@ namespace CWComments3
             // entries in the usage file, so it must stay unique across handlers.
             CountsArray = (string[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(CountsArray, new string[TotalCounts + 1]);
             CountsArray[TotalCounts] = "RefPunctuation " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
-            Microsoft.Office.Interop.Word.Comments comments2 = applicationObject.Selection.Comments;
-            Range reportRange = applicationObject.Selection.Range;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
+            Range range = applicationObject.Selection.Range;
             object Missing = System.Reflection.Missing.Value;
-            comments2.Add(reportRange, ref Missing);
+            comments.Add(range, ref Missing);
 			applicationObject.Selection.TypeText("Appropriate punctuation is missing in this reference.");
             if (CountsValid)
             {

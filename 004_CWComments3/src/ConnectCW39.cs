@@ -27,12 +27,12 @@ namespace CWComments3
             CountsArray[TotalCounts] = "Revise" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
             // The comment is added first so that the typing below lands in the new comment's text
             // rather than in the document body. Missing.Value leaves Word's optional comment text
             // empty.
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             // TypeText writes at the current selection, and once Comments.Add has run that
             // selection sits inside the new comment. Putting this call before the Add would type
             // the feedback into the student's paper.
@@ -69,11 +69,11 @@ namespace CWComments3
             CountsArray[TotalCounts] = "CitationsParenthetical" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
             // Comments.Add must come before TypeText so that the feedback text is written into the
             // comment.
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("A common parenthetical citation includes the author's surname and year of publication; under certain circumstances a page number is also included.");
             if (CountsValid == true)
             {
@@ -97,9 +97,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "CitationWithinText" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("When citing a single work by a single author with the author named within the text, the year of the work (and sometimes the page number) should immediately follow author name in parentheses. The author's name is not needed in the parenthetical citation.");
             if (CountsValid == true)
             {
@@ -121,9 +121,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "CiteInsidePunctuation" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Be sure to include the citation within the sentence that is being cited, i.e., before the end of sentence punctuation (., ?, or !)");
             if (CountsValid == true)
             {
@@ -145,9 +145,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "AsCitedIn" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Secondary sources should be identified with a citation that indicates 'as cited in', 'quoted in', or 'qtd. In' within the parenthetical citation. ");
             if (CountsValid == true)
             {
@@ -168,9 +168,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "SameSurname" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Authors with the same surname should also have their initials included in every in-text citation.");
             if (CountsValid == true)
             {
@@ -192,9 +192,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "CitationNeeded" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Citation needed.");
             if (CountsValid == true)
             {
@@ -215,9 +215,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "CitationMismatch" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("This citation does not have a corresponding entry on the reference page. This may be due to oversight or you may not have included all of the authors in the citation or reference listing.");
             if (CountsValid == true)
             {
@@ -238,9 +238,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "UnknownAuthor" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("For a work that has an unknown author or a reference that is legal material, cite in text the short form of the title and the year of publication. ");
             if (CountsValid == true)
             {
@@ -262,9 +262,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "Footnotes" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Footnotes are used to strengthen the text and should not be overly elaborate or express any unnecessary information. A footnote should relay one simple thought not several complex thoughts. When a footnote is numbered it is typically relaying information about sources within the text.");
             if (CountsValid == true)
             {
@@ -286,9 +286,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "Required" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("When quoting another work within the paper include author, year, and page citation or paragraph number.");
             if (CountsValid == true)
             {
@@ -310,9 +310,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "InTextQuotations" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("An in-text quotation should integrate effectively into the sentence and/or paragraph structure of your paper and should appear within double quotation marks.");
             if (CountsValid == true)
             {
@@ -333,9 +333,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "LongQuotes" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Particularly long quotations should appear as a block quotation.");
             if (CountsValid == true)
             {
@@ -357,9 +357,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "BlockQuotes" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Block quotes are properly formatted by left justifying the text of the quotation, starting the quote on its own line, indenting the entire quote a half-inch from the left margin, and by citing the source (Surname, year, p. #) in parentheses following the quote punctuation.");
             if (CountsValid == true)
             {
@@ -382,9 +382,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "InsidePunctuation" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("For quotes less than 40 words the citation should appear after the quotation mark and before the punctuation.");
             if (CountsValid == true)
             {
@@ -405,9 +405,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "AfterPunctuation" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("For block quotes cite the source (Surname, year, p. #) in parentheses following the quote punctuation.");
             if (CountsValid == true)
             {
@@ -428,9 +428,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "QuoteChanges" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("All direct quotations must be quoted exactly as written in original source, with the exception of changing the case of the first letter of the first word quoted to a capital letter. All other changes or omissions from the exact original source when quoting must be indicated, except when there is a citation within the original material you are quoting, in which case you may omit the citation unless doing so would alter the meaning of the quote.");
             if (CountsValid == true)
             {
@@ -451,9 +451,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "QuotationwithinaQuote" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Double quotation marks are used when something is quoted within a quote. The outer-most quotation is indicated by double quote marks and a quote within the quote is indicated by single quote marks (i.e. ' ').");
             if (CountsValid == true)
             {
@@ -476,9 +476,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "IntegrateQuote" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("Integrate this quote into the sentence so that it makes sense and is grammatically correct.");
             if (CountsValid == true)
             {
@@ -499,9 +499,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "IntroPhraseComma" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("A phrase that introduces a quote should be followed by a comma.");
             if (CountsValid == true)
             {
@@ -522,9 +522,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "IntroClauseColon" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("A clause that introduces a quote should be followed by a colon.");
             if (CountsValid == true)
             {
@@ -546,9 +546,9 @@ namespace CWComments3
             CountsArray[TotalCounts] = "NoPrecedingPunctuation" + " " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments word_comments = applicationObject.Selection.Comments;
             Word.Range word_range = applicationObject.Selection.Range;
-            object reference = System.Reflection.Missing.Value;
+            object missing = System.Reflection.Missing.Value;
 
-            word_comments.Add(word_range, ref reference);
+            word_comments.Add(word_range, ref missing);
             applicationObject.Selection.TypeText("This quotation does not need any preceding punctuation.");
             if (CountsValid == true)
             {

@@ -23,9 +23,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "OverUnderUse " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Avoid overuse or underuse of abbreviations.");
             //Stream Tracking
             if (CountsValid == true)
@@ -47,9 +47,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "ScientificUnitofMeasurement " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("If a scientific unit of measurement is used following a numerical value, then abbreviations and symbols can be used; otherwise the units of measurements should be written out.");
             //Stream Tracking
             if (CountsValid == true)
@@ -71,9 +71,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "CommonJournalAbbreviations " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("The best rule of thumb is to assume that the reader is not familiar with the abbreviation and to write the word out the first time it appears, regardless of what scientific journal recognizes it.");
             //Stream Tracking
             if (CountsValid == true)
@@ -95,9 +95,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefNewPage " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Start on a new page (MLA Chapter 5, 5.3.2, 130-31).");
             //Stream Tracking
             if (CountsValid == true)
@@ -119,9 +119,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefHeading " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("The Works Cited page must have ꞌꞌWorks Citedꞌꞌ as the title, centered on the page (MLA Chapter 5, 5.3.2, 130-31). ");
             //Stream Tracking
             if (CountsValid == true)
@@ -157,9 +157,9 @@ namespace MLAComments3
             // Type.Missing leaves the optional Text argument of Comments.Add unset. That creates
             // an empty comment and puts the selection inside it, which is what lets the next
             // TypeText fill the comment rather than overwrite the student's text.
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Each work cited in the Works Cited page must be in hanging-indent format (MLA Chapter 5, 5.3.2, 130-31, see also figure 12, 131). ");
             //Stream Tracking
             if (CountsValid == true)
@@ -188,9 +188,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefDoubleSpace " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("The Works Cited page should be consistent with the double-spaced format throughout the paper (MLA Chapter 5, 5.3.2, 130-31). ");
             //Stream Tracking
             if (CountsValid == true)
@@ -212,9 +212,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefReferenceMismatch " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("This reference does not have a corresponding citation in your paper. This may be due to oversight or you may have not included all of the authors in the citation or reference listing.");
             //Stream Tracking
             if (CountsValid == true)
@@ -237,9 +237,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefReferenceDetails " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("The references should be sufficient to back up the research but do not need to be tedious and unnecessarily lengthy.");
             //Stream Tracking
             if (CountsValid == true)
@@ -260,9 +260,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefGreatReferencePage " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Great Works Cited page!");
             //Stream Tracking
             if (CountsValid == true)
@@ -283,9 +283,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "Alphabetical " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("The order of the works should be alphabetical by last name of the first author, letter by letter (MLA Chapter 5, 5.3.3, 131-32).");
             //Stream Tracking
             if (CountsValid == true)
@@ -307,9 +307,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "SameAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("If there are multiple works by the same author(s), they are ordered alphabetical by title. Subsequent entries have three hyphens in place of the author(s) names (MLA Chapter 5, 5.3.4, 133).  ");
             //Stream Tracking
             if (CountsValid == true)
@@ -331,9 +331,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "SameAuthorwithCoauthors " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Entries with one author should come before entries with that same author and multiple other authors (MLA Chapter 5, 5.3.4, 134). ");
             //Stream Tracking
             if (CountsValid == true)
@@ -355,9 +355,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefNoAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             // Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Works with no author should be alphabetized by the first significant word in the title (MLA Chapter 5, 5.3.4, 133).");
             //Stream Tracking
             if (CountsValid == true)
@@ -379,9 +379,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "OrganizationAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Work with an organization listed as the author should be placed in alphabetical order by the first significant word in the organization name (MLA Chapter 5, 5.4.9, 145).");
             //Stream Tracking
             if (CountsValid == true)
@@ -403,9 +403,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefSourceInappropriate " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("This source is not appropriate for this paper.");
             //Stream Tracking
             if (CountsValid == true)
@@ -427,9 +427,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefPunctuation " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("Appropriate punctuation is missing in this reference.");
             //Stream Tracking
             if (CountsValid == true)
@@ -451,9 +451,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefAuthorName " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("The first name listed in the work should always be inverted (Surname, First Name and Middle Name or Initial) while the subsequent names will be in first name last name format.");
             //Stream Tracking
             if (CountsValid == true)
@@ -475,9 +475,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefMultipleAuthors " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("All authors in are typically included in the reference. You may name only the frist author and add et al. for those works with more than three authors (MLA Chapter 5, 5.5.4, 155).");
             //Stream Tracking
             if (CountsValid == true)
@@ -499,9 +499,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefOrganizationAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("When an organization is the author, be sure to include the full name of the organization  (MLA Chapter 5, 5.5.5, 156).");
             //Stream Tracking
             if (CountsValid == true)
@@ -523,9 +523,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefRefNoAuthor " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("In works with no author the title takes the author position (MLA Chapter 5, 5.4.9, 145).");
             //Stream Tracking
             if (CountsValid == true)
@@ -547,9 +547,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "RefAuthorEditors " + System.DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
             Word.Comments commentsObj = applicationObject.Selection.Comments;
             Word.Range range = applicationObject.Selection.Range;
-            object obj = Type.Missing;
+            object missing = Type.Missing;
             //Adding to the Document Comment & Text written in the Document Comment
-            commentsObj.Add(range, ref obj);
+            commentsObj.Add(range, ref missing);
             applicationObject.Selection.TypeText("When referencing an edited book (not a chapter in an edited book) the editors of the book should take the place of the author name (MLA Chapter 5, 5.5.3, 153).");
             //Stream Tracking
             if (CountsValid == true)

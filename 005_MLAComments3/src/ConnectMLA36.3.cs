@@ -52,11 +52,11 @@ namespace MLAComments3
                 {
                     // The true argument opens FILE_NAME in append mode and creates it if it does
                     // not exist. Earlier lines are never rewritten.
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
                     // Opening and closing the writer on every click flushes each entry at once.
                     // Nothing is lost if Word closes before the add-in unloads.
-                    Sr2.Close();
+                    sw.Close();
                 }
                 // This increment keeps TotalCounts equal to the number of filled slots. If any
                 // step above throws, this line is skipped, and the next click reuses and
@@ -90,9 +90,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Do not use pronouns referring to the previous sentence, thought, or idea. Ambiguity in the use of voice and the use of vague comparisons should be avoided because it creates confusion within the paper.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -114,9 +114,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Pronouns are used to replace nouns and should agree with all other words in the sentence both in number and in gender.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -138,9 +138,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Expression of human qualities should not be used when referring to animals or things.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -164,9 +164,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Avoid using contractions in formal writing.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -190,9 +190,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("The language in this passage is too weak. Do not use qualifying language (e.g., seems or tends) when definitive language is appropriate.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -219,9 +219,9 @@ namespace MLAComments3
                     "Be careful in the use of overly strong, definitive language. Rarely are current or historical events, research, or peoples' behaviors easily defined by a single perspective. Be cautious in over-stating points as ꞌꞌtruthꞌꞌ or ꞌꞌprovenꞌꞌ or ꞌꞌunquestionable,ꞌꞌ as they may not only be untrue, unproven, and questionable, but may also undermine the strength of the paper.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -243,9 +243,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Colorful and dramatic language or overly creative writing undermines the strength of the paper and distracts the reader from the paper's key message. Revise this section to better support the arguments or points being made.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -267,9 +267,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Vague language can diminish the overall quality of a paper and allow a reader to misunderstand key themes, points, or arguments. Revise this section to increase its clarity.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -294,9 +294,9 @@ namespace MLAComments3
                     "Casual language can diminish the overall quality of a paper and allow a reader to misunderstand key themes, points, or arguments. Revise this section to increase its clarity.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -318,9 +318,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Direct quotes should be used sparingly. Paraphrase and integrate this passage.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -345,9 +345,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Avoid using rhetorical questions in formal writing as they rarely add any value.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -370,9 +370,9 @@ namespace MLAComments3
                     "This term is not familiar enough to use without definition. Define this term the first time you use it in text so that the reader understands the use of the term throughout the paper.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -394,9 +394,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("The overuse of technical terms (i.e., jargon) that are unnecessary or irrelevant weakens the paper. Try to be creative in word expression and not use the same term repeatedly.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -421,9 +421,9 @@ namespace MLAComments3
                     "Make sure when identifying people - especially living persons - that sensitivity is given in how they are labeled. For example, an appropriate way to address a group of people within a paper would be 'individuals who have been diagnosed with a personality disorder' rather than addressing the group as 'the personality disorder group.'");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -445,9 +445,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Specific appropriate terms should be used in reference to ethnicity and race consistently throughout the paper.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -469,9 +469,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Rewrite this passage to remove the masculine pronoun that refers to both sexes. This can be done through the use of articles (e.g., a police officer) or plural nouns (e.g., when police officers . . ., they . . .).");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -498,9 +498,9 @@ namespace MLAComments3
                 // that click.
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -524,9 +524,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Avoid using first person in formal writing.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -548,9 +548,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Avoid using second person in formal writing.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -572,9 +572,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Do not refer to yourself in the third person.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }
@@ -598,9 +598,9 @@ namespace MLAComments3
                 applicationObject.Selection.TypeText("Use 'we' only when referring to yourself and your coauthors.");
                 if (CountsValid)
                 {
-                    StreamWriter Sr2 = new StreamWriter(FILE_NAME, true);
-                    Sr2.WriteLine(CountsArray[TotalCounts]);
-                    Sr2.Close();
+                    StreamWriter sw = new StreamWriter(FILE_NAME, true);
+                    sw.WriteLine(CountsArray[TotalCounts]);
+                    sw.Close();
                 }
                 TotalCounts++;
             }

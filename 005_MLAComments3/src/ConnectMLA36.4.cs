@@ -44,9 +44,9 @@ namespace MLAComments3
 			if (CountsValid) {
 				// The file is opened in append mode and closed after each entry. Earlier lines are
 				// kept, and each use reaches disk as soon as the button is pressed.
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			// The counter is advanced last, so the entry written above and the array slot filled
 			// at the start share the same index.
@@ -67,9 +67,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("In this instance, use passive voice to draw attention to the object of the sentence.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -87,9 +87,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use past tense.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -107,9 +107,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use present tense.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -127,9 +127,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use future tense.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -147,9 +147,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use consistent verb tense throughout this passage.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -167,9 +167,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Periods ( . ) are most frequently used to end declarative sentences. They are also used in many abbreviations (e.g., Ph.D., Dr., Mrs.) and when noting initials in a name, such as D. B. Cooper.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -187,9 +187,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("When presenting lists of three or more items, be sure to separate each item with a comma (e.g., milk, bread, and butter). Commas may also be used to assist the reader in making sense of long passages or compound sentences by indicating opportunities for brief pauses.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -208,9 +208,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use an exclamation point ( ! ) to convey emphasis of a particular point or an outburst/outcry in dialogue, but use it sparingly to avoid undermining the strength of your text. This mark should appear within quotes, brackets, and parentheses only when it is part of the original text.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -228,9 +228,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Add a colon ( : ) after a key phrase/clause in order to add subsequent text that emphasizes or elaborates upon the meaning of the key phrase/clause.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -248,9 +248,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("A semicolon ( ; ) should be used to separate independent clauses within a sentence.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -268,9 +268,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Single quotation marks ( ‘ ) can be used within double quotation marks to denote text that was originally contained within double quotes in the original passage or source material.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -288,9 +288,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Double quotation marks ( ″ ) are used at the beginning and ending of a (non-block) direct quotation. They can also be used to convey the ironic or slang nature of a word or phrase or to identify article or chapter titles within text.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -310,9 +310,9 @@ namespace MLAComments3
 			// comment as well.
 			applicationObject.Selection.TypeText("An apostrophe ( ‘ ) can be used to indicate the possessive form of nouns and to indicate the omission of letters in a contraction. To make a singular noun possessive, add an apostrophe followed by an S (e.g., the cat’s toy). To make a plural noun possessive, add an S followed by an apostrophe (e.g., the teachers’ salaries). An apostrophe is never used to make a singular word plural. An apostrophe can also be used to create contractions (e.g., can’t, won’t, shouldn’t). ");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -330,9 +330,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Parentheses ( ) are most often used to identify independent elements within a sentence or paragraph, such as reference citations (See Table 12). They are also used to denote items appearing in a series (e.g., (a) Apples, (b) Pears, (c) Oranges), and to enclose certain numerical or statistical data, such as formulas, equations, and statistical information.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -350,9 +350,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Brackets ( [ ] ) are used highlight changes to quotations added by someone other than the author of the source material. Brackets can also be used to insert parenthetical material within text already enclosed within parentheses, or to denote certain types of statistical data, such as confidence intervals.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -370,9 +370,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use a hyphen ( - ) when creating compound terms from more than one word.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -390,9 +390,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use an en dash ( – ) to join words of similar weight in a compound adjective, such as heart–lung transplant or blackberry–rhubarb pie.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -410,9 +410,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("Use an em dash ( — ) to add text to a sentence that supplements or diverges from the main clause. No spaces should appear to either side of the em dash.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -430,9 +430,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("This word is misspelled.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -450,9 +450,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("The word should be singular.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}
@@ -470,9 +470,9 @@ namespace MLAComments3
 			comments.Add(range, ref missing);
 			applicationObject.Selection.TypeText("The word should be plural.");
 			if (CountsValid) {
-				var tmp = new StreamWriter(FILE_NAME, append: true);
-				tmp.WriteLine(CountsArray[TotalCounts]);
-				tmp.Close();
+				var sw = new StreamWriter(FILE_NAME, append: true);
+				sw.WriteLine(CountsArray[TotalCounts]);
+				sw.Close();
 			}
 			TotalCounts++;
 		}

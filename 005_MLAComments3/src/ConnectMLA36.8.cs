@@ -37,11 +37,11 @@ namespace MLAComments3
 
             // Taken from the Selection before the comment is added, because adding a comment moves
             // the selection.
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
             // The new comment covers the selected range. With an empty selection, Word anchors it
             // at the insertion point.
-            commentss.Add(myRange);
+            comments.Add(myRange);
             // Comments.Add moves the selection into the new comment, so this text goes into the
             // comment, not into the student's paper. Swapping this line with the Add call would
             // put the text into the document body.
@@ -79,9 +79,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "TwoSubheadings " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             // Typed into the comment that was just added, because Add moved the selection there.
             applicationObject.Selection.TypeText("Avoid the use of single subheadings in a section.");
 
@@ -105,9 +105,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "Missing " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Headings help guide the reader. A heading would go well here.");
 
             if (CountsValid)
@@ -131,9 +131,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "NewPage " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("This heading should start a new page. Insert a page break here.");
 
             if (CountsValid)
@@ -156,9 +156,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "UseHeadings " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Use section headings and subheadings to guide the reader.");
 
             if (CountsValid)
@@ -182,9 +182,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "HeadingsConsistent " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Use consistent formatting for headings of the same level.");
 
             if (CountsValid)
@@ -208,9 +208,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "HeadingLevels " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Use level of heading to communicate the relationship of passages to one another.");
 
             if (CountsValid)
@@ -235,9 +235,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "NiceHeadings " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Nice use of headings.");
 
             if (CountsValid)
@@ -260,9 +260,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "ZeroToNine " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             // The text contains typographic single quotes; TypeText inserts them exactly as
             // written in this literal.
             applicationObject.Selection.TypeText("Typically spell out all single-digit numbers from zero to nine (e.g., ‘two’ instead of ‘2’).");
@@ -288,9 +288,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "TenorAbove " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("When a number(s) is 10 or above in a paper, then the numeral(s) are typically expressed as a numeral (e.g., 10).");
 
             if (CountsValid)
@@ -313,9 +313,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "ZeroTo100 " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("It is acceptable to spell out whole numbers (e.g., ‘one or twenty’ instead of ‘1 or 20’) from zero to one hundred.");
 
             if (CountsValid)
@@ -338,9 +338,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "BeginningaSentence " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             // The quoted examples here use straight apostrophes, unlike the typographic quotes in
             // ZeroToNine and ZeroTo100. TypeText inserts whichever characters the literal holds.
             applicationObject.Selection.TypeText("The word format of a number (e.g., 'Ten' instead of '10') should be used with any numbers that begin a sentence or title/heading (MLA, Chapter 3, 3.5.2, 82).");
@@ -366,9 +366,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "MathematicalExpression " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("When a number is cited in statistical/mathematical format as a percentage or a fraction, it should be expressed as a numeral (e.g., 16%) (MLA, Chapter 3, 3.5.4, 83).");
 
             if (CountsValid)
@@ -392,9 +392,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "MeasurementExpression " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("When a number is stated directly before a unit of measurement it should be expressed as a numeral (e.g., 10mg).");
 
             if (CountsValid)
@@ -417,9 +417,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "TimeDateandAge " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("When a number is expressed as a time, date, or age then it is typically written as a numeral (e.g., 20 years).");
 
             if (CountsValid)
@@ -443,9 +443,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "PluralNoApostrophe " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Whenever numbers are written in plural form they should not contain an apostrophe (e.g., 50s, sixties).(MLA, Chapter 3, 3.2.7g, 75).");
 
             if (CountsValid)
@@ -469,9 +469,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "CommaUse " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Commas are typically inserted for every three digits in a number unless commas do not commonly break up the number, such as in the instance of page numbers, temperature, serial numbers, etc. (MLA, Chapter 3, 3.5.3, 83)");
 
             if (CountsValid)
@@ -496,9 +496,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "CommonandAcceptedNumbers " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("When expressing common fractions and commonly recognized numbers write out the number as a word (e.g., one sixth, or Ten Commandments).");
 
             if (CountsValid)
@@ -522,9 +522,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "OrdinalandCardinal " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             applicationObject.Selection.TypeText("Ordinal numbers should be treated the same as cardinal numbers (e.g., ordinal - sixth grade, cardinal- six grades).");
 
             if (CountsValid)
@@ -548,9 +548,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "DataDisplaysPurpose " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             // The literal ends with a trailing space, so the comment text ends with a space as
             // well.
             applicationObject.Selection.TypeText("Data displays are important to organize the material and relay the information to the reader, are mathematically efficient, and can lighten up an overwhelming amount of text heavy information in a manuscript by providing visual stimulation. ");
@@ -576,9 +576,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "TablesEfficiency " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             // The trailing space in the literal is typed into the comment too.
             applicationObject.Selection.TypeText("To efficiently prepare a data display, make sure the design is organized, fulfills a primary purpose, and is flexible for use with different kinds of data. ");
 
@@ -603,9 +603,9 @@ namespace MLAComments3
             CountsArray[TotalCounts] = "TablesOverUse " + DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") + " " + applicationObject.ActiveDocument.Name;
 
 
-            Microsoft.Office.Interop.Word.Comments commentss = applicationObject.Selection.Comments;
+            Microsoft.Office.Interop.Word.Comments comments = applicationObject.Selection.Comments;
             Microsoft.Office.Interop.Word.Range myRange = applicationObject.Selection.Range;
-            commentss.Add(myRange);
+            comments.Add(myRange);
             // The apostrophe in "Don't" is a typographic character, and TypeText inserts it
             // exactly as written.
             applicationObject.Selection.TypeText("Don’t overuse graphs and tables within your paper because it will disrupt the flow and layout of the paper.");

@@ -47,12 +47,12 @@ namespace MLAComments3
 
                 // Missing.Value leaves the comment's Text argument unset, so the comment starts
                 // empty and its wording comes from TypeText below.
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
                 // Add must come before TypeText. The typed text is meant to land inside this new,
                 // empty comment. If the selection were still on the essay, TypeText would replace
                 // the student's highlighted text.
-                wdComments.Add(wdCommentRange,ref Anchor);
+                wdComments.Add(wdCommentRange,ref missing);
 
                 // This wording is what the student sees. The log entry records only the button
                 // name.
@@ -93,9 +93,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Nice.");
                 if (CountsValid == true)
@@ -125,9 +125,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Good.");
                 if (CountsValid == true)
@@ -155,9 +155,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Excellent!");
                 if (CountsValid == true)
@@ -185,9 +185,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Great point!");
                 if (CountsValid == true)
@@ -211,9 +211,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("I really like this!");
                 if (CountsValid == true)
@@ -242,9 +242,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Good line of thinking.");
                 if (CountsValid == true)
@@ -272,9 +272,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Nice sentence.");
                 if (CountsValid == true)
@@ -301,9 +301,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Really good word choice!");
                 if (CountsValid == true)
@@ -331,9 +331,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Elaborate on this a bit more.");
                 if (CountsValid == true)
@@ -361,9 +361,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Delete.");
                 if (CountsValid == true)
@@ -392,9 +392,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Add a space here.");
                 if (CountsValid == true)
@@ -423,9 +423,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("There is an unnecessary space here; delete it.");
                 if (CountsValid == true)
@@ -453,9 +453,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use a period here.");
                 if (CountsValid == true)
@@ -483,9 +483,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use a comma here.");
                 if (CountsValid == true)
@@ -512,9 +512,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use a question mark here.");
                 if (CountsValid == true)
@@ -543,9 +543,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use an exclamation mark here.");
                 if (CountsValid == true)
@@ -573,9 +573,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use a colon here.");
                 if (CountsValid == true)
@@ -603,9 +603,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use a semicolon here.");
                 if (CountsValid == true)
@@ -633,9 +633,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use a single quotation mark here.");
                 if (CountsValid == true)
@@ -663,9 +663,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use a double quotation mark here.");
                 if (CountsValid == true)
@@ -692,9 +692,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 applicationObject.Selection.TypeText("Use an apostrophe here.");
                 if (CountsValid == true)
@@ -721,9 +721,9 @@ namespace MLAComments3
             Word.Range wdCommentRange = applicationObject.Selection.Range;
             {
 
-                object Anchor = System.Reflection.Missing.Value;
+                object missing = System.Reflection.Missing.Value;
 
-                wdComments.Add(wdCommentRange, ref Anchor);
+                wdComments.Add(wdCommentRange, ref missing);
 
                 // Each handler has its own fixed wording. Adding a button means copying this whole
                 // sequence, including the array growth and the final increment, to keep the log
