@@ -377,11 +377,10 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "shareemail " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
-        Dim screview As System.Diagnostics.Process
         ' Process.Start hands the URL to the shell, which opens it in the default browser. The
         ' returned Process can be Nothing when an already running browser takes the request, so
-        ' nothing should depend on it.
-        screview = System.Diagnostics.Process.Start("http://www.vendor.example/gradeassist/share/")
+        ' it is not kept.
+        System.Diagnostics.Process.Start("http://www.vendor.example/gradeassist/share/")
         If CountsValid = True Then
             Dim sw As New System.IO.StreamWriter(FILE_NAME, True)
             sw.WriteLine(CountsArray(TotalCounts))
@@ -396,11 +395,10 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "sharetwitter " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
-        Dim screview As System.Diagnostics.Process
         ' The status text is URL-encoded by hand, with %20 for each space. Any wording change has
         ' to keep that encoding, because a raw ampersand would start a new query parameter and cut
         ' the message short.
-        screview = System.Diagnostics.Process.Start("http://twitter.com/home?status=@GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.vendor.example/gradeassist/")
+        System.Diagnostics.Process.Start("http://twitter.com/home?status=@GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.vendor.example/gradeassist/")
         If CountsValid = True Then
             Dim sw As New System.IO.StreamWriter(FILE_NAME, True)
             sw.WriteLine(CountsArray(TotalCounts))
@@ -415,10 +413,9 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "sharefacebook " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
-        Dim screview As System.Diagnostics.Process
         ' The target address is passed unencoded as the u parameter. It contains no spaces or
         ' ampersands, so no escaping is needed as long as that stays true.
-        screview = System.Diagnostics.Process.Start("http://www.facebook.com/share.php?u=http://www.vendor.example/gradeassist/")
+        System.Diagnostics.Process.Start("http://www.facebook.com/share.php?u=http://www.vendor.example/gradeassist/")
         If CountsValid = True Then
             Dim sw As New System.IO.StreamWriter(FILE_NAME, True)
             sw.WriteLine(CountsArray(TotalCounts))
@@ -433,10 +430,9 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "sharelinkedin " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
-        Dim screview As System.Diagnostics.Process
         ' Title and summary are separate query parameters, each encoded the same way. A raw
         ' ampersand inside either would split it.
-        screview = System.Diagnostics.Process.Start("http://www.linkedin.com/shareArticle?mini=true&&title=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&summary=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.vendor.example/gradeassist/&url=http://www.vendor.example/gradeassist/")
+        System.Diagnostics.Process.Start("http://www.linkedin.com/shareArticle?mini=true&&title=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&summary=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.vendor.example/gradeassist/&url=http://www.vendor.example/gradeassist/")
         If CountsValid = True Then
             Dim sw As New System.IO.StreamWriter(FILE_NAME, True)
             sw.WriteLine(CountsArray(TotalCounts))
@@ -451,10 +447,9 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "sharetumblr " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
-        Dim screview As System.Diagnostics.Process
         ' Every space in the name and description is encoded as %20. Keep that encoding when
         ' editing the wording.
-        screview = System.Diagnostics.Process.Start("http://www.tumblr.com/share/link?url=www.vendor.example/gradeassist/&name=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&description=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.vendor.example/gradeassist/")
+        System.Diagnostics.Process.Start("http://www.tumblr.com/share/link?url=www.vendor.example/gradeassist/&name=GradeAssist:%20Grade%20papers%20faster%20and%20improve%20students'%20writing!&description=GradeAssist%20helps%20me%20grade%20faster%20and%20it%20improves%20my%20students'%20writing!%20Download%20the%20free%20trial%20at%20http://www.vendor.example/gradeassist/")
         If CountsValid = True Then
             Dim sw As New System.IO.StreamWriter(FILE_NAME, True)
             sw.WriteLine(CountsArray(TotalCounts))
@@ -469,8 +464,7 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "sharedelicious " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
-        Dim screview As System.Diagnostics.Process
-        screview = System.Diagnostics.Process.Start("http://del.icio.us/post?url=http://www.vendor.example/gradeassist/")
+        System.Diagnostics.Process.Start("http://del.icio.us/post?url=http://www.vendor.example/gradeassist/")
         If CountsValid = True Then
             Dim sw As New System.IO.StreamWriter(FILE_NAME, True)
             sw.WriteLine(CountsArray(TotalCounts))
@@ -485,8 +479,7 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "sharestumbleupon " & DateTime.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & If(applicationObject.Documents.Count > 0, applicationObject.ActiveDocument.Name, "")
 
-        Dim screview As System.Diagnostics.Process
-        screview = System.Diagnostics.Process.Start("http://www.stumbleupon.com/submit?url=http://www.vendor.example/gradeassist/")
+        System.Diagnostics.Process.Start("http://www.stumbleupon.com/submit?url=http://www.vendor.example/gradeassist/")
         If CountsValid = True Then
             Dim sw As New System.IO.StreamWriter(FILE_NAME, True)
             sw.WriteLine(CountsArray(TotalCounts))

@@ -34,15 +34,15 @@ Partial Public Class ConnectMLA37
         ' slot.
         CountsArray(TotalCounts) = "TransitionWeak " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Your transitional statement is missing or is too weak."
             ' Adding through the selection's Comments moves the insertion point into the new
             ' comment. Add must therefore come before TypeText, or the message would overwrite the
             ' selected text in the paper.
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             ' The message is typed exactly as written, including any trailing space.
             applicationObject.Selection.TypeText(message)
@@ -78,12 +78,12 @@ Partial Public Class ConnectMLA37
         ' are compared against.
         CountsArray(TotalCounts) = "Parallel " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Use parallel construction within sentence format."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -113,12 +113,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "NewParagraph " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "This sentence should be a new paragraph."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -140,13 +140,13 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "NoNewParagraph " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             ' This message ends with a space, and that space is typed into the comment.
             Dim message = "This sentence should not begin a new paragraph. Combine and integrate this into the previous paragraph to make the organization clearer and more logical. "
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -170,12 +170,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "ParagraphTooLong " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "In most writing, excessively long paragraphs should be avoided."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -197,12 +197,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "ParagraphTooShort " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Avoid short paragraphs (i.e., less than four sentences). Reserve the use of short paragraphs for introductions, conclusions, and lists."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -224,12 +224,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "OffFocus " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "This part of the paper isn’t clearly related to your stated topic. Revise or remove this section to increase the clarity and strength of the text."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -255,12 +255,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "StateEarlier " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "This should be introduced earlier in the paper."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -282,13 +282,13 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "StateLater " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             ' This message ends with a space, and that space is typed into the comment.
             Dim message = "This should be introduced later in the paper. "
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -310,12 +310,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "VarySentence " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Using the same sentence structure over and over throughout a paper makes it a chore to read and can weaken the effectiveness of the text."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -337,12 +337,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "VaryVocabulary " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Frequent repetition of similar words weakens prose and discourages people from reading to the end of an essay. Use a wider variety of words to effectively convey intent and increase the readability of the text."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -364,12 +364,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "ConnectionUnclear " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "The connection between these ideas is unclear."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -395,12 +395,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "MoreDetail " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Add additional detail to more fully explain or support this line of thought."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -422,12 +422,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "MissingTopicSentence " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "This paragraph is missing a topic sentence"
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -449,12 +449,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "RelateTopicSentence " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Each paragraph should address only one idea. The topic sentence and all other sentences within the paragraph should relate and address the same idea."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -476,12 +476,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "MissingOrganizingSentence " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "This paragraph is missing an introductory/organizing sentence or two."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -503,12 +503,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "SentenceOrder " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Sentences in a paragraph should be ordered systematically (e.g., compare and contrast, chronological, simple to complex, less important to more important, etc.)."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -530,12 +530,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "CommunicateOrder " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Inform the reader of sentence organization with the use of transitional words (e.g., first or more important)."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -557,12 +557,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "EaseIntoDifficult " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Allow the reader to ease into new information and tough subject matter within the paper. Start the paragraph with familiar information and then slowly introduce the detail and unfamiliar information. Always assume the reader is not as familiar with the subject as the writer."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -586,12 +586,12 @@ Partial Public Class ConnectMLA37
         ' sees this spelling.
         CountsArray(TotalCounts) = "InrodcutoryParagraph " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "This section needs an introductory paragraph to help guide the reader. Introduce the key terms of this section to the reader."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -620,12 +620,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "SupportMainPoints " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "Every main point should have direct support from the literature."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 
@@ -651,12 +651,12 @@ Partial Public Class ConnectMLA37
         ReDim Preserve CountsArray(TotalCounts)
         CountsArray(TotalCounts) = "Revise " & Date.UtcNow.ToString("MM.dd.yyyy HH:mm:ss ") & " " & applicationObject.ActiveDocument.Name
 
-        Dim cc As Word.Comments = applicationObject.Selection.Comments
-        Dim c As Word.Range = applicationObject.Selection.Range
+        Dim comments As Word.Comments = applicationObject.Selection.Comments
+        Dim range As Word.Range = applicationObject.Selection.Range
 
-        With cc
+        With comments
             Dim message = "This section should be revised further."
-            Dim newComment As Word.Comment = .Add(c)
+            Dim newComment As Word.Comment = .Add(range)
 
             applicationObject.Selection.TypeText(message)
 

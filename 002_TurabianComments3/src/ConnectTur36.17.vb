@@ -34,16 +34,16 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
+            Dim outputFile As System.IO.StreamWriter
             ' The True argument opens the file for appending, so earlier lines are kept and a
             ' missing file is created.
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
             ' Only the newest entry, at index TotalCounts, is written. Entries recorded while
             ' CountsValid was False are never written afterwards by these handlers.
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
+            outputFile.WriteLine(CountsArray(TotalCounts))
             ' Close flushes the line, so each press reaches the file before the handler returns.
-            outputFile_WriteLine.Close()
+            outputFile.Close()
         End If
 
         ' TotalCounts advances only after the document edit and the log write have both succeeded.
@@ -71,11 +71,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -100,11 +100,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -129,11 +129,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -159,11 +159,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -188,11 +188,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -217,11 +217,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -246,11 +246,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -276,11 +276,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -306,11 +306,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -335,11 +335,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -364,11 +364,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -394,11 +394,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -423,11 +423,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -452,11 +452,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -481,11 +481,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -511,11 +511,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -540,11 +540,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -567,11 +567,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -594,11 +594,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note that the following code opens and closes the file specified for every instance.
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -621,11 +621,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1
@@ -648,11 +648,11 @@ Partial Public Class ConnectTur36
 
         If CountsValid Then
             '*** Note: opens and closes the file specified for every instance. Did not see a more efficient alternative, only a slight risk of data loss
-            Dim outputFile_WriteLine As System.IO.StreamWriter
-            outputFile_WriteLine = New System.IO.StreamWriter(FILE_NAME, True)
+            Dim outputFile As System.IO.StreamWriter
+            outputFile = New System.IO.StreamWriter(FILE_NAME, True)
 
-            outputFile_WriteLine.WriteLine(CountsArray(TotalCounts))
-            outputFile_WriteLine.Close()
+            outputFile.WriteLine(CountsArray(TotalCounts))
+            outputFile.Close()
         End If
 
         TotalCounts += 1

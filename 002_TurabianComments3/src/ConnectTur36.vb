@@ -50,10 +50,10 @@ Partial Public Class ConnectTur36
             ftpWReq.Credentials = New Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
             ftpWReq.Method = Net.WebRequestMethods.Ftp.UploadFile
 
-            Dim FileReader() As Byte = IO.File.ReadAllBytes(FILE_NAME) 'using this method, all bytes of the file are read into FileReader
+            Dim FileBytes() As Byte = IO.File.ReadAllBytes(FILE_NAME) 'using this method, all bytes of the file are read into FileBytes
             Try
                 Using RequestStream As IO.Stream = ftpWReq.GetRequestStream() 'Using the method, set RequestStream 
-                    RequestStream.Write(FileReader, 0, FileReader.Length) 'Write filereader into request stream
+                    RequestStream.Write(FileBytes, 0, FileBytes.Length) 'Write FileBytes into request stream
                     RequestStream.Close() 'Close the RequestStream
 
                     IO.File.Delete(FILE_NAME)

@@ -48,11 +48,11 @@ Partial Public Class ConnectAPA3
       ' Append mode creates the file if it is absent and never truncates existing lines. Opening
       ' and closing the file per click means each entry is on disk as soon as that click is
       ' handled.
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
       ' Writes the entry just stored, so the file line and the array slot always hold the same
       ' text.
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -74,9 +74,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Choose a better word to more clearly or effectively convey this point.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -96,9 +96,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Using words with which you are familiar will strengthen your writing and make it easier for your reader to understand.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -118,9 +118,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Use the possessive noun form.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -140,9 +140,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("An apostrophe is used to make a word possessive; this word should not have an apostrophe.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -162,9 +162,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("There refers to a place or direction (there was a dog crossing the road). Their is a plural possessive pronoun. They're is the contraction for they are.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -181,9 +181,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Who's is the contraction for who is. Whose is possessive that permits the reference to things as well as people.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -201,9 +201,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("You're is the contraction for you are. Your is the possessive form of you.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -224,9 +224,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("It's means 'it is.' Its is a possessive pronoun, like my or hers. Its' is not a word.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -244,9 +244,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Most of the time, affect is a verb and effect is a noun. Exceptions are rare.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -262,9 +262,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Could is used to express uncertainty of ability or commitment. Can is used to express confidence of ability. ")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -280,9 +280,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Can is used to express confidence of ability or in casual language a request for permission. May is used to express the probability of ability or event or a request for permission in formal writing. ")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -299,9 +299,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Who refers to a person, 'that' and 'which' refer to an animal or a thing.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -320,9 +320,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Whom' is used when the sentence refers to a person as a him or her, 'who' is used when the sentence refers to a person as a he or she.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -340,9 +340,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("This is two words, not one (a lot).")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -358,9 +358,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Already refers to time (e.g., I already cleaned my room); all ready is an indication of preparation (The students are all ready for the exam). ")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -375,9 +375,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("All right means adequate or satisfactory. Alright is not a word.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -393,9 +393,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Anyone is a singular pronoun that is typically used to ascribe an action or characteristic to all people (e.g., anyone would have opened that door). Any one is more dramatic version of any that refers to a person or group.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -410,9 +410,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Capital refers to the seat of government (Raleigh is the capital of North Carolina). Capitol is used to refer to the building where legislators meet.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -427,9 +427,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Compliment means to praise (verb) or is a positive remark (noun). Complement means to complete or to add to in a different way (verb) or something\someone that completes or adds to in a different way (noun).")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -444,9 +444,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Discreet means prudent or circumspect. Discrete means separate or distinct.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 
@@ -464,9 +464,9 @@ Partial Public Class ConnectAPA3
     applicationObject.Selection.TypeText("Use 'e.g.' to clarify a preceding statement by citing an example. Use 'i.e.' to clarify a preceding statement by expanding or restating the statement more specifically.")
 
     If (CountsValid = True) Then
-      Dim sr As StreamWriter = New StreamWriter(FILE_NAME, True)
-      sr.WriteLine(CountsArray(TotalCounts))
-      sr.Close()
+      Dim sw As StreamWriter = New StreamWriter(FILE_NAME, True)
+      sw.WriteLine(CountsArray(TotalCounts))
+      sw.Close()
 
     End If
 

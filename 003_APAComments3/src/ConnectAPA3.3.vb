@@ -38,11 +38,11 @@ Partial Public Class ConnectAPA3
                 ' True opens in append mode and creates the file if it is missing. The writer is
                 ' opened and closed on each click, so each line reaches the file at once rather
                 ' than waiting for a later flush.
-                Dim fs As New StreamWriter(FILE_NAME, True)
+                Dim sw As New StreamWriter(FILE_NAME, True)
                 ' Only the current click's entry is written. Earlier entries were already appended
                 ' by their own clicks.
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             ' The counter goes up only after the comment and the log line succeed. If any step
             ' above throws, the next click reuses and overwrites the same slot. The array then
@@ -63,9 +63,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("A paper that discusses multiple experiments should reflect the same organized structure as a single-study research paper and should be split into two sections labeled Test or Experiment 1 and Test or Experiment 2 (Chapter 2, 2.09, p. 36).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -85,9 +85,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("The paper order for an experimental paper is as follows: 1) title page; 2) abstract (on a separate page); 3) introduction; 4) method; 5) results; 6) discussion; 7) reference(s) (on a separate page from the body of the paper); 8) footnotes (separate page); and 9) appendices (separate page) (Chapter 2, Figure 2.1, p. 41-59).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -105,9 +105,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("A literature review is a critique of published research. This review should inform the reader of previous research conducted in the field relevant to a particular topic. It should analyze and explain any room for improvement in the methods, results, or conclusions that have been drawn (Chapter 1, 1.02, p. 10).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -127,9 +127,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Empirical studies consist only of primary research (research that is actually conducted by the researcher). The Introduction should consist of the research dilemma, preliminary background, and the intent and necessity behind the research (Chapter 1, 1.01, p. 10).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -149,9 +149,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Case studies contain information regarding studies conducted on individuals or a specific group. A case study may identify a lack of information in an important area or introduce an effective theory or application that solves a problem (Chapter 1, 1.05, p. 11).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -171,9 +171,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Theoretical articles take published research and combine the information and conclusions to further an already existing theory or to develop a new theory (Chapter 1, 1.03, p. 10).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -191,9 +191,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Really nice opening to your introduction!")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -211,9 +211,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Good organization of the literature.")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -231,9 +231,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Great literature review!")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -251,9 +251,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("The hypothesis should be logically derived based on the literature review. Your review and/or organization of the literature doesn't support this hypothesis adequately (Chapter 2, 2.05, p. 28).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -271,9 +271,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Each hypothesis/research question should have clearly developed rationale in the literature review (Chapter 2, 2.05, p. 28).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -291,9 +291,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("The hypothesis or thesis statement should be located towards the end of the introduction after the background information has been given in the beginning of the paper (Chapter 2, 2.05, p. 28).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -311,9 +311,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("In the case of multiple hypotheses within one paper make sure background information and rationale are efficiently explained for each hypothesis (Chapter 2, 2.05, p. 28).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -331,9 +331,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("The hypothesis or thesis statement is missing.")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -351,9 +351,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("The hypothesis needs to be clearer and more concise (Chapter 2, 2.05, p. 28).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -371,9 +371,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("If a hypothesis or thesis statement contains words or concepts that would be considered operational definitions, these definitions need to be explained as well.")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -391,9 +391,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("The method section should be split into several different subcategories with two different emphases: one emphasis describing participants and the other describing the procedure (Chapter 2, 2.06, p. 28) (Figure 2.1 pp. 44-45). It is common for it to be in in three main subsections including a) Participants, b) Instruments, and c) Procedure.")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -411,9 +411,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Subsections should cover a) experimental manipulations or interventions, b) sampling procedures/size, c) measurement approaches, and d) research design/procedure. The methodology should be stated with clarity so the study is understandable and repeatable (Chapter 2, 2.06, p. 28) (Figure 2.1 pp. 44-45).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -431,9 +431,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("Important characteristics of the participants or subjects are discussed thoroughly in the method section of the paper. Any important demographic characteristics of the participant population are thoroughly described because it is important to illustrate the representativeness of the sample (Chapter 2, Section 2.06, p. 29) (Figure 2.1 pp. 44-45 and Figure 2.2 pp. 54-56).")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With
@@ -451,9 +451,9 @@ Partial Public Class ConnectAPA3
             End With
             applicationObject.Selection.TypeText("The process, requirements, and regulations used in recruiting participants should be clarified in this section.  ")
             If CountsValid Then
-                Dim fs As New StreamWriter(FILE_NAME, True)
-                fs.WriteLine(CountsArray(TotalCounts))
-                fs.Close()
+                Dim sw As New StreamWriter(FILE_NAME, True)
+                sw.WriteLine(CountsArray(TotalCounts))
+                sw.Close()
             End If
             TotalCounts += 1
         End With

@@ -42,13 +42,13 @@ Partial Public Class ConnectAPA3
             If CountsValid Then
                 ' Passing True opens the file for appending and creates it if it does not exist.
                 ' Earlier lines are never overwritten.
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts)) ' write any APA comments in the file specified by FILE_NAME
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts)) ' write any APA comments in the file specified by FILE_NAME
 
 
                 ' The file is opened and closed on every click, so the handle is not held open
                 ' between clicks.
-                objWriter1.Close() 'Close the file.
+                objWriter.Close() 'Close the file.
             End If
 
             ' The counter advances only after this click's line is stored and, when logging is on,
@@ -73,9 +73,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Great point!")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -93,9 +93,9 @@ Partial Public Class ConnectAPA3
             .TypeText("I really like this!")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -110,9 +110,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Good line of thinking.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -128,9 +128,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Nice sentence.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -146,9 +146,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Really good word choice!")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -169,9 +169,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Elaborate on this a bit more.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -185,9 +185,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Delete.") ' Delete
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -201,9 +201,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Add a space here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -221,9 +221,9 @@ Partial Public Class ConnectAPA3
             .TypeText("There is an unnecessary space here; delete it.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -241,9 +241,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a period here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -257,9 +257,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a comma here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -275,9 +275,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a question mark here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -293,9 +293,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use an exclamation mark here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -309,9 +309,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a colon here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -327,9 +327,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a semicolon here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -344,9 +344,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a single quotation mark here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -362,9 +362,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a double quotation mark here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -378,9 +378,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use an apostrophe here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -394,9 +394,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use parentheses here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
         End With
@@ -412,9 +412,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use brackets [ ] here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -432,9 +432,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use braces { } here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
@@ -451,9 +451,9 @@ Partial Public Class ConnectAPA3
             .TypeText("Use a hyphen here.")
 
             If CountsValid Then
-                Dim objWriter1 As New System.IO.StreamWriter(FILE_NAME, True)
-                objWriter1.WriteLine(CountsArray(TotalCounts))
-                objWriter1.Close()
+                Dim objWriter As New System.IO.StreamWriter(FILE_NAME, True)
+                objWriter.WriteLine(CountsArray(TotalCounts))
+                objWriter.Close()
             End If
             TotalCounts = TotalCounts + 1
 
