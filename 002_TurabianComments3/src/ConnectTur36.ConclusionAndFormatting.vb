@@ -39,11 +39,11 @@ Partial Public Class ConnectTur36
         ' The file is opened in append mode, created if it is missing, and closed after one line.
         ' Each click therefore reaches disk on its own instead of waiting until shutdown.
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
+            Dim sw As New StreamWriter(FILE_NAME, True)
             ' Writes the entry at the current index, which is why the counter advances only after
             ' this line.
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         ' Advanced last so that the array slot and the file write above use the same index. If an
@@ -61,9 +61,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("A single paper is rarely the definitive word on any particular topic. Identify and suggest to readers future avenues of exploration or research that would complement or extend the ideas or research in your paper.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -79,9 +79,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("The conclusion is not sufficiently supported by what is written in the paper.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -97,9 +97,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("The conclusion is too weak. Revisit the main points of the paper and revise the conclusions to be relevant, focused, and supported by the rest of the paper.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -115,9 +115,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Include supplemental materials in appendices. Appendices might include brief information that is easily printed, a discussion of any complicated tools used, and any article lists that were not previously mentioned but bear source data for the paper.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -133,9 +133,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -151,9 +151,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Capitalize this word.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -169,9 +169,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Do not use capital letters in this instance.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -187,9 +187,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Capitalize all of these letters.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -205,9 +205,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Use lower case letters.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -223,9 +223,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Use sentence case capitalization convention for this phrase (i.e., capitalize the first word and any proper nouns).")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -241,9 +241,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Use title case capitalization for this phrase (i.e. Capitalize the First Word and all Major Words in this Phrase).")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -259,9 +259,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Capitalization is required for major words in proper nouns and trade names.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -277,9 +277,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Capitalization is required in major words of titles and headings.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -295,9 +295,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Ensure that text is left-aligned.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -313,9 +313,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Center this text.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -331,9 +331,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Right-align this text.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -349,9 +349,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Apply full justification to this text.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -367,9 +367,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Please remove all formatting (different font faces, sized, bold, etc.) from this text.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -385,9 +385,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Bold.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -403,9 +403,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Italicize.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -421,9 +421,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Underline.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
@@ -439,9 +439,9 @@ Partial Public Class ConnectTur36
         applicationObject.Selection.TypeText("Increase the size of this selection to differentiate it from the surrounding text.")
 
         If CountsValid Then
-            Dim File As New StreamWriter(FILE_NAME, True)
-            File.WriteLine(CountsArray(TotalCounts))
-            File.Close()
+            Dim sw As New StreamWriter(FILE_NAME, True)
+            sw.WriteLine(CountsArray(TotalCounts))
+            sw.Close()
 
         End If
         TotalCounts += 1
