@@ -57,7 +57,6 @@ Partial Public Class ConnectTur36
                     RequestStream.Close() 'Close the RequestStream
 
                     IO.File.Delete(FILE_NAME)
-                    RequestStream.Dispose()
                 End Using
             Catch ex As Net.WebException
                 'the stats file is kept and sent at the next shutdown
