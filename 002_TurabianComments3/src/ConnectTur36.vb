@@ -49,6 +49,7 @@ Partial Public Class ConnectTur36
             ftpWReq = System.Net.WebRequest.Create(tFileName)
             ftpWReq.Credentials = New Net.NetworkCredential("FTP_USER", "FTP_PASSWORD")
             ftpWReq.Method = Net.WebRequestMethods.Ftp.UploadFile
+            ftpWReq.EnableSsl = True 'the login and the usage file go over TLS
 
             Dim FileBytes() As Byte = IO.File.ReadAllBytes(FILE_NAME) 'using this method, all bytes of the file are read into FileBytes
             Try
@@ -62,6 +63,8 @@ Partial Public Class ConnectTur36
                 'the stats file is kept and sent at the next shutdown
             Catch ex As IO.IOException
                 'the stats file is kept and sent at the next shutdown
+            Catch ex As Security.Authentication.AuthenticationException
+                'the server's certificate is not trusted: the stats file is kept and sent at the next shutdown
             End Try
         End If
     End Sub

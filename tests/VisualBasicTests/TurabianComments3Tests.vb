@@ -148,6 +148,7 @@ Public Class TurabianComments3Tests
         Dim usage = "TitlePageRequirements 12.15.2026 10:00:00  " & Guid.NewGuid().ToString() & ".docx" & vbCrLf
         File.WriteAllText(LogFile, usage)
         Dim started = DateTime.Now
+        ' The stand-in server takes the upload only over TLS.
         addIn.OnBeginShutdown(Nothing)
         Assert.False(File.Exists(LogFile))
         Dim uploaded = Assert.Single(Directory.GetFiles(StatsFolder), Function(f) File.ReadAllText(f) = usage)
